@@ -16,10 +16,10 @@ Partial Public Class frmUSB
         musicfox.Visible = False
         'Check operating system version.
         'System.Windows.Forms.SystemInformation() -> DualMonitor!!! Win8->2monitors->Formsize: total size, not usable for design!
-        splitOSvers = Split(My.Computer.Info.OSFullName)
+        splitOSvers = Split(My.Computer.Info.OSFullName & "  ")
         ' Split with no delimiter breaks the name at spaces, and the third word is taken:
-        ' "Microsoft Windows 10 Pro" gives "10". A name of fewer than three words throws
-        ' IndexOutOfRangeException here, and the rest of Load does not run.
+        ' "Microsoft Windows 10 Pro" gives "10". The two spaces appended give a shorter name,
+        ' such as Mono's "Unix", an empty third word instead of an IndexOutOfRangeException.
         osVersion = splitOSvers(2)
         ' WIN8up is only ever set True here and never reset, so any other third word, such as "7",
         ' leaves it at its prior value. The test is an exact string compare, so a word like "11"

@@ -9,8 +9,6 @@ Imports Microsoft.Win32
 Partial Public Class frmUSB
     Inherits System.Windows.Forms.Form
 
-    Private Const VendorID As Integer = 1396
-    Private Const ProductID As Integer = 48129
 
     Private Sub ReadJLipFile()
         If File.Exists(JLipFilePath) Then

@@ -1,7 +1,6 @@
 Partial Public Class frmUSB
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function DeleteUrlCacheEntry Lib "wininet.dll" Alias "DeleteUrlCacheEntryA" (ByVal lpszUrlName As String) As Long
 
 #Region "Updates"
 

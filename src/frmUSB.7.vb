@@ -263,6 +263,7 @@ Partial Public Class frmUSB
     ''' All periodic work is counted in timer ticks, not seconds.
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Timer1.Tick
+        aliveCtr = CUShort(aliveCtr Mod UShort.MaxValue + 1) ' tells Startup's watchdog that the main window runs
         ' Remembers the window position every 11 ticks, skipped while minimized so a minimized
         ' position is never stored.
         If WindowState <> FormWindowState.Minimized Then

@@ -9,14 +9,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class frmUSB
     Inherits Form
 
-    ''' <summary>
-    ''' This is the ANSI entry point. Command text is converted to the system code page, so a path
-    ''' with characters outside that code page reaches MCI altered. Reply text goes into the buffer
-    ''' passed as lpstrReturnString, at most uReturnLength characters; pass Nothing and 0 when no
-    ''' reply is needed. A return of zero means success, and any other value is an MCI error code.
-    ''' hwndCallback matters only when the command asks for notify.
-    ''' </summary>
-    Public Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Integer, ByVal hwndCallback As Integer) As Integer
 
     ''' <summary>
     ''' The USB vendor and product IDs are 16-bit values. Held in a 32-bit Integer, &amp;H574 is
@@ -255,14 +247,6 @@ Partial Public Class frmUSB
     ''' </summary>
     Private m_hWnd As Long
 
-    ''' <summary>
-    ''' This WinINet call removes the cache entry for one URL, so the next request for that URL goes
-    ''' to the server instead of being answered from the local cache. The result is nonzero on
-    ''' success and zero when there was no entry or it could not be removed; compare it only against
-    ''' zero.
-    ''' </summary>
-    Private Declare Function DeleteUrlCacheEntry Lib "wininet.dll" Alias "DeleteUrlCacheEntryA" _
-        (ByVal lpszUrlName As String) As Long
 
     ''' <summary>
     ''' Shows a native message box owned by hwnd. wType carries the button and icon flags. The

@@ -4,15 +4,11 @@ Imports System.Net
 Partial Public Class frmUSB
     Inherits System.Windows.Forms.Form
 
-    Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, ByVal lpstrReturnString As String, _
-                                                       ByVal uReturnLength As Integer, ByVal hwndCallback As Integer) As Integer
 
     '/* For LoaderAPI */
 
     '/* For RAW HID */
 
-    Private Declare Function DeleteUrlCacheEntry Lib "wininet.dll" Alias "DeleteUrlCacheEntryA" ( _
-        ByVal lpszUrlName As String) As Long
 
     Private Sub check4update2()
         If USBstat.Text <> "Connected" Then Exit Sub
