@@ -336,6 +336,7 @@ Partial Public Class frmUSB
             If UPDATEdelayed Then
                 UPDATEdelayed = False
                 starttransferDO()
+                If started Then started = False : running = True ' as Flash_Click does after starttransfer
             End If
         End If
 

@@ -436,11 +436,11 @@ Partial Public Class frmUSB
         If UAW = False Then
             UAW = True
             UpdateAnyway.BackColor = Color.LawnGreen
-            check4updateLight()
+            If IPonly Then check4updateLight2() Else check4updateLight()
         Else
             UAW = False
             UpdateAnyway.BackColor = diagbackcolor
-            check4updateLight()
+            If IPonly Then check4updateLight2() Else check4updateLight()
         End If
     End Sub
     Private Sub Flash_Click(sender As Object, e As EventArgs) Handles Flash.Click
@@ -449,6 +449,7 @@ Partial Public Class frmUSB
         Else
             check4update()
         End If
+        If availableFW.Text = "error" Or fsize <= 1000 Then Exit Sub ' the download failed: nothing to flash
         If BIDena And BIDenaWarn = 0 Then
             If language = "EN" Then
                 MsgBox("Better to remove BID from setup before updating the S32. Not necessary to save it to S32." & vbLf &
