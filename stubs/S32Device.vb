@@ -32,12 +32,17 @@ Public Class S32Device
     Private Shared flashLen As Integer, flashAddr As Integer, flashVer As UInteger
 
     Shared Sub New()
-        Reset()
+        Factory()
     End Sub
 
-    ' Back to the state it leaves the factory in, unplugged; it plugs itself in after the next
-    ' first ConnectToHID.
+    ' Back to the state it leaves the factory in, unplugged, and HIDDLLInterface to before its first
+    ' ConnectToHID, after which the device plugs itself in again (for tests).
     Public Shared Sub Reset()
+        Factory()
+        HIDDLLInterface.StandInReset()
+    End Sub
+
+    Private Shared Sub Factory()
         Present = False
         PlugAt = 0
         Out.Clear()
@@ -60,7 +65,6 @@ Public Class S32Device
         Dim obe() As UInteger = {2200, 2, 3, 0, &H272B, 330, 126, 80, &H1805, &H110C, &H1E00, 12, 1800, 90, 2, &HF14}
         Array.Copy(obe, 0, Bid, 57, obe.Length)
         Bid(120) = 1
-        HIDDLLInterface.StandInReset()
     End Sub
 
     ' Plugs it in (the form hears OnPlugged, then OnChanged).
