@@ -67,6 +67,7 @@ Public Class S32Device
         Bid(120) = 1
     End Sub
 
+    ' Plug and Unplug are for tests, called on the program's UI thread (as inside Ui.Run).
     ' Plugs it in (the form hears OnPlugged, then OnChanged).
     Public Shared Sub Plug()
         PlugAt = 0
@@ -76,6 +77,7 @@ Public Class S32Device
 
     ' Pulls it out (the form hears OnUnplugged); whatever it was doing is dropped.
     Public Shared Sub Unplug()
+        PlugAt = 0
         Present = False
         Out.Clear()
         mode = Modes.Idle
@@ -101,8 +103,8 @@ Public Class S32Device
     ' One report from the host (64 bytes, without the report ID).
     Friend Shared Sub Receive(p As Byte())
         If mode = Modes.FlashHeader Then
-            If p(0) = AscW("0") AndAlso p(1) = AscW("3") AndAlso p(2) = AscW("l") AndAlso p(3) = AscW("j") Then
-                flashLen = (CInt(p(15)) << 24) Or (CInt(p(16)) << 16) Or (CInt(p(17)) << 8) Or p(18)
+            flashLen = (CInt(p(15)) << 24) Or (CInt(p(16)) << 16) Or (CInt(p(17)) << 8) Or p(18)
+            If Text.Encoding.ASCII.GetString(p, 0, 4) = "03lj" AndAlso flashLen >= 0 Then
                 Dim ver() As String = Text.Encoding.ASCII.GetString(p, 5, 10).Split("."c)
                 flashVer = CUInt((CInt(ver(0)) << 8) Or CInt(ver(1)))
                 Flashed = New Byte(flashLen - 1) {}
@@ -110,8 +112,7 @@ Public Class S32Device
                 mode = Modes.Flashing
                 Out.Enqueue(G(0))
             Else
-                mode = Modes.Idle
-                Out.Enqueue(Report(AscW("F")))
+                mode = Modes.Idle   ' no reply: the host has not started its flash (fsize <= 6)
             End If
             Return
         End If
