@@ -64,7 +64,6 @@ Partial Class frmUSB
         Me.T3select.Size = New System.Drawing.Size(40, 20)
         Me.T3select.TabIndex = 3
         Me.T3select.Tag = "z"
-        Me.T3select.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'T2lt
         '
@@ -114,7 +113,6 @@ Partial Class frmUSB
         Me.T2select.Size = New System.Drawing.Size(40, 20)
         Me.T2select.TabIndex = 7
         Me.T2select.Tag = "z"
-        Me.T2select.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'GBspeedalarms
         '
@@ -140,7 +138,6 @@ Partial Class frmUSB
         Me.MaxSpeedSelect.ReadOnly = True
         Me.MaxSpeedSelect.Size = New System.Drawing.Size(40, 20)
         Me.MaxSpeedSelect.TabIndex = 0
-        Me.MaxSpeedSelect.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'MinSpeedSelect
         '
@@ -151,7 +148,6 @@ Partial Class frmUSB
         Me.MinSpeedSelect.ReadOnly = True
         Me.MinSpeedSelect.Size = New System.Drawing.Size(46, 20)
         Me.MinSpeedSelect.TabIndex = 1
-        Me.MinSpeedSelect.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label92
         '
@@ -235,7 +231,6 @@ Partial Class frmUSB
         Me.CellVolt1.ReadOnly = True
         Me.CellVolt1.Size = New System.Drawing.Size(34, 20)
         Me.CellVolt1.TabIndex = 1
-        Me.CellVolt1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.CellVolt1.Value = New Decimal(New Integer() {2, 0, 0, 0})
         '
         'CellVolt01
@@ -247,7 +242,6 @@ Partial Class frmUSB
         Me.CellVolt01.ReadOnly = True
         Me.CellVolt01.Size = New System.Drawing.Size(40, 20)
         Me.CellVolt01.TabIndex = 2
-        Me.CellVolt01.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.CellVolt01.Value = New Decimal(New Integer() {25, 0, 0, 0})
         '
         'Label89
@@ -309,7 +303,6 @@ Partial Class frmUSB
         Me.tempPAlimit.ReadOnly = True
         Me.tempPAlimit.Size = New System.Drawing.Size(45, 20)
         Me.tempPAlimit.TabIndex = 7
-        Me.tempPAlimit.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'VolLimit1
         '
@@ -320,7 +313,6 @@ Partial Class frmUSB
         Me.VolLimit1.ReadOnly = True
         Me.VolLimit1.Size = New System.Drawing.Size(30, 20)
         Me.VolLimit1.TabIndex = 8
-        Me.VolLimit1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'VolLimit0
         '
@@ -331,7 +323,6 @@ Partial Class frmUSB
         Me.VolLimit0.ReadOnly = True
         Me.VolLimit0.Size = New System.Drawing.Size(40, 20)
         Me.VolLimit0.TabIndex = 9
-        Me.VolLimit0.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'CapaLimit
         '
@@ -342,7 +333,6 @@ Partial Class frmUSB
         Me.CapaLimit.ReadOnly = True
         Me.CapaLimit.Size = New System.Drawing.Size(45, 20)
         Me.CapaLimit.TabIndex = 10
-        Me.CapaLimit.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'VolLimitLabel2
         '
@@ -527,7 +517,6 @@ Partial Class frmUSB
         Me.nazaTimerMM.Name = "nazaTimerMM"
         Me.nazaTimerMM.Size = New System.Drawing.Size(40, 20)
         Me.nazaTimerMM.TabIndex = 2
-        Me.nazaTimerMM.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'nazaTimerHH
         '
@@ -537,7 +526,6 @@ Partial Class frmUSB
         Me.nazaTimerHH.Name = "nazaTimerHH"
         Me.nazaTimerHH.Size = New System.Drawing.Size(36, 20)
         Me.nazaTimerHH.TabIndex = 3
-        Me.nazaTimerHH.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label105
         '
@@ -567,7 +555,6 @@ Partial Class frmUSB
         Me.nazaLalt.Name = "nazaLalt"
         Me.nazaLalt.Size = New System.Drawing.Size(60, 20)
         Me.nazaLalt.TabIndex = 6
-        Me.nazaLalt.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label102
         '
@@ -587,7 +574,6 @@ Partial Class frmUSB
         Me.nazaLdistance.Name = "nazaLdistance"
         Me.nazaLdistance.Size = New System.Drawing.Size(60, 20)
         Me.nazaLdistance.TabIndex = 8
-        Me.nazaLdistance.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label98
         '
@@ -607,7 +593,6 @@ Partial Class frmUSB
         Me.nazaLubec01.Name = "nazaLubec01"
         Me.nazaLubec01.Size = New System.Drawing.Size(34, 20)
         Me.nazaLubec01.TabIndex = 10
-        Me.nazaLubec01.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'nazaLubec
         '
@@ -617,7 +602,6 @@ Partial Class frmUSB
         Me.nazaLubec.Name = "nazaLubec"
         Me.nazaLubec.Size = New System.Drawing.Size(34, 20)
         Me.nazaLubec.TabIndex = 11
-        Me.nazaLubec.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label101
         '
@@ -728,7 +712,6 @@ Partial Class frmUSB
         Me.MagDdegrees.Name = "MagDdegrees"
         Me.MagDdegrees.Size = New System.Drawing.Size(46, 20)
         Me.MagDdegrees.TabIndex = 5
-        Me.MagDdegrees.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TZbox
         '
@@ -750,7 +733,6 @@ Partial Class frmUSB
         Me.MagDminutes.Name = "MagDminutes"
         Me.MagDminutes.Size = New System.Drawing.Size(40, 20)
         Me.MagDminutes.TabIndex = 7
-        Me.MagDminutes.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'TZlabel
         '
@@ -848,7 +830,6 @@ Partial Class frmUSB
         Me.ImotCal.ReadOnly = True
         Me.ImotCal.Size = New System.Drawing.Size(44, 20)
         Me.ImotCal.TabIndex = 0
-        Me.ImotCal.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label5
         '
@@ -973,7 +954,6 @@ Partial Class frmUSB
         Me.Pinion.Name = "Pinion"
         Me.Pinion.Size = New System.Drawing.Size(40, 20)
         Me.Pinion.TabIndex = 4
-        Me.Pinion.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'ComboBox3
         '
@@ -1005,7 +985,6 @@ Partial Class frmUSB
         Me.Maingear.Name = "Maingear"
         Me.Maingear.Size = New System.Drawing.Size(44, 20)
         Me.Maingear.TabIndex = 7
-        Me.Maingear.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label39
         '
@@ -1035,7 +1014,6 @@ Partial Class frmUSB
         Me.HZR01.Name = "HZR01"
         Me.HZR01.Size = New System.Drawing.Size(32, 20)
         Me.HZR01.TabIndex = 10
-        Me.HZR01.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'NumericUpDown13
         '
@@ -1044,7 +1022,6 @@ Partial Class frmUSB
         Me.NumericUpDown13.Name = "NumericUpDown13"
         Me.NumericUpDown13.Size = New System.Drawing.Size(40, 20)
         Me.NumericUpDown13.TabIndex = 11
-        Me.NumericUpDown13.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumericUpDown13.Visible = False
         '
         'Label40
@@ -1075,7 +1052,6 @@ Partial Class frmUSB
         Me.HZR001.Name = "HZR001"
         Me.HZR001.Size = New System.Drawing.Size(32, 20)
         Me.HZR001.TabIndex = 14
-        Me.HZR001.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'NumericUpDown15
         '
@@ -1084,7 +1060,6 @@ Partial Class frmUSB
         Me.NumericUpDown15.Name = "NumericUpDown15"
         Me.NumericUpDown15.Size = New System.Drawing.Size(32, 20)
         Me.NumericUpDown15.TabIndex = 15
-        Me.NumericUpDown15.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumericUpDown15.Visible = False
         '
         'NumericUpDown16
@@ -1094,7 +1069,6 @@ Partial Class frmUSB
         Me.NumericUpDown16.Name = "NumericUpDown16"
         Me.NumericUpDown16.Size = New System.Drawing.Size(44, 20)
         Me.NumericUpDown16.TabIndex = 16
-        Me.NumericUpDown16.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumericUpDown16.Visible = False
         '
         'Label43
@@ -1124,7 +1098,6 @@ Partial Class frmUSB
         Me.NumericUpDown17.Name = "NumericUpDown17"
         Me.NumericUpDown17.Size = New System.Drawing.Size(32, 20)
         Me.NumericUpDown17.TabIndex = 19
-        Me.NumericUpDown17.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumericUpDown17.Visible = False
         '
         'Label45
@@ -1144,7 +1117,6 @@ Partial Class frmUSB
         Me.NumericUpDown18.Name = "NumericUpDown18"
         Me.NumericUpDown18.Size = New System.Drawing.Size(32, 20)
         Me.NumericUpDown18.TabIndex = 21
-        Me.NumericUpDown18.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumericUpDown18.Visible = False
         '
         'Label46
@@ -1174,7 +1146,6 @@ Partial Class frmUSB
         Me.R1.Name = "R1"
         Me.R1.Size = New System.Drawing.Size(40, 20)
         Me.R1.TabIndex = 24
-        Me.R1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.R1.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Label47
@@ -1203,7 +1174,6 @@ Partial Class frmUSB
         Me.NumericUpDown20.Name = "NumericUpDown20"
         Me.NumericUpDown20.Size = New System.Drawing.Size(40, 20)
         Me.NumericUpDown20.TabIndex = 27
-        Me.NumericUpDown20.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumericUpDown20.Visible = False
         '
         'R01
@@ -1214,7 +1184,6 @@ Partial Class frmUSB
         Me.R01.Name = "R01"
         Me.R01.Size = New System.Drawing.Size(32, 20)
         Me.R01.TabIndex = 28
-        Me.R01.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'NumericUpDown22
         '
@@ -1223,7 +1192,6 @@ Partial Class frmUSB
         Me.NumericUpDown22.Name = "NumericUpDown22"
         Me.NumericUpDown22.Size = New System.Drawing.Size(32, 20)
         Me.NumericUpDown22.TabIndex = 29
-        Me.NumericUpDown22.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.NumericUpDown22.Visible = False
         '
         'Label49
@@ -1244,7 +1212,6 @@ Partial Class frmUSB
         Me.R001.Name = "R001"
         Me.R001.Size = New System.Drawing.Size(32, 20)
         Me.R001.TabIndex = 31
-        Me.R001.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'Label50
         '
@@ -1367,7 +1334,6 @@ Partial Class frmUSB
         Me.BaudrateCorr.ReadOnly = True
         Me.BaudrateCorr.Size = New System.Drawing.Size(40, 20)
         Me.BaudrateCorr.TabIndex = 9
-        Me.BaudrateCorr.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'BRClabel
         '
@@ -1556,7 +1522,6 @@ Partial Class frmUSB
         Me.SBUSmanESC1.Name = "SBUSmanESC1"
         Me.SBUSmanESC1.Size = New System.Drawing.Size(44, 20)
         Me.SBUSmanESC1.TabIndex = 3
-        Me.SBUSmanESC1.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.SBUSmanESC1.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'FUT10button
@@ -1597,7 +1562,7 @@ Partial Class frmUSB
         Me.LabelS7.Name = "LabelS7"
         Me.LabelS7.Size = New System.Drawing.Size(32, 12)
         Me.LabelS7.TabIndex = 0
-        Me.LabelS7.Text = "S7 CURR"
+        Me.LabelS7.Text = "S7 CUR"
         '
         'S7ss
         '
@@ -1681,7 +1646,7 @@ Partial Class frmUSB
         Me.LabelS10.Name = "LabelS10"
         Me.LabelS10.Size = New System.Drawing.Size(32, 12)
         Me.LabelS10.TabIndex = 9
-        Me.LabelS10.Text = "S10 CURR"
+        Me.LabelS10.Text = "S10 CUR"
         '
         'S10ss
         '
@@ -1901,7 +1866,6 @@ Partial Class frmUSB
         Me.JETIaltAddr.Name = "JETIaltAddr"
         Me.JETIaltAddr.Size = New System.Drawing.Size(48, 20)
         Me.JETIaltAddr.TabIndex = 3
-        Me.JETIaltAddr.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.JETIaltAddr.Value = New Decimal(New Integer() {21, 0, 0, 0})
         '
         'JETIaltAddrButton
@@ -1936,9 +1900,9 @@ Partial Class frmUSB
         '
         Me.hottGPS.BackColor = System.Drawing.Color.LightGray
         Me.hottGPS.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.hottGPS.Location = New System.Drawing.Point(126, 42)
+        Me.hottGPS.Location = New System.Drawing.Point(131, 42)
         Me.hottGPS.Name = "hottGPS"
-        Me.hottGPS.Size = New System.Drawing.Size(30, 22)
+        Me.hottGPS.Size = New System.Drawing.Size(29, 22)
         Me.hottGPS.TabIndex = 7
         Me.hottGPS.Text = "GPS"
         Me.hottGPS.UseVisualStyleBackColor = False
@@ -1947,9 +1911,9 @@ Partial Class frmUSB
         '
         Me.hottVARIO.BackColor = System.Drawing.Color.LightGray
         Me.hottVARIO.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.hottVARIO.Location = New System.Drawing.Point(96, 42)
+        Me.hottVARIO.Location = New System.Drawing.Point(94, 42)
         Me.hottVARIO.Name = "hottVARIO"
-        Me.hottVARIO.Size = New System.Drawing.Size(30, 22)
+        Me.hottVARIO.Size = New System.Drawing.Size(37, 22)
         Me.hottVARIO.TabIndex = 8
         Me.hottVARIO.Text = "VARIO"
         Me.hottVARIO.UseVisualStyleBackColor = False
@@ -1958,7 +1922,7 @@ Partial Class frmUSB
         '
         Me.hottEAM.BackColor = System.Drawing.Color.LightGray
         Me.hottEAM.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.hottEAM.Location = New System.Drawing.Point(66, 42)
+        Me.hottEAM.Location = New System.Drawing.Point(64, 42)
         Me.hottEAM.Name = "hottEAM"
         Me.hottEAM.Size = New System.Drawing.Size(30, 22)
         Me.hottEAM.TabIndex = 9
@@ -1969,7 +1933,7 @@ Partial Class frmUSB
         '
         Me.hottGAM.BackColor = System.Drawing.Color.LightGray
         Me.hottGAM.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.hottGAM.Location = New System.Drawing.Point(36, 42)
+        Me.hottGAM.Location = New System.Drawing.Point(34, 42)
         Me.hottGAM.Name = "hottGAM"
         Me.hottGAM.Size = New System.Drawing.Size(30, 22)
         Me.hottGAM.TabIndex = 10
@@ -1982,7 +1946,7 @@ Partial Class frmUSB
         Me.hottESC.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.hottESC.Location = New System.Drawing.Point(6, 42)
         Me.hottESC.Name = "hottESC"
-        Me.hottESC.Size = New System.Drawing.Size(30, 22)
+        Me.hottESC.Size = New System.Drawing.Size(28, 22)
         Me.hottESC.TabIndex = 11
         Me.hottESC.Text = "ESC"
         Me.hottESC.UseVisualStyleBackColor = False

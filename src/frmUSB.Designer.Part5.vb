@@ -185,7 +185,6 @@ Partial Class frmUSB
         Me.NumberOfAlarmlines.ReadOnly = True
         Me.NumberOfAlarmlines.Size = New System.Drawing.Size(36, 20)
         Me.NumberOfAlarmlines.TabIndex = 2
-        Me.NumberOfAlarmlines.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'CUSBgb
         '
@@ -728,7 +727,6 @@ Partial Class frmUSB
         Me.i2cNumBytes.Name = "i2cNumBytes"
         Me.i2cNumBytes.Size = New System.Drawing.Size(44, 20)
         Me.i2cNumBytes.TabIndex = 8
-        Me.i2cNumBytes.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         Me.i2cNumBytes.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'i2cGo
@@ -749,7 +747,6 @@ Partial Class frmUSB
         Me.i2cRegAdd.Name = "i2cRegAdd"
         Me.i2cRegAdd.Size = New System.Drawing.Size(44, 20)
         Me.i2cRegAdd.TabIndex = 10
-        Me.i2cRegAdd.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'i2cAddSelRightShifted
         '
@@ -759,7 +756,6 @@ Partial Class frmUSB
         Me.i2cAddSelRightShifted.Name = "i2cAddSelRightShifted"
         Me.i2cAddSelRightShifted.Size = New System.Drawing.Size(44, 20)
         Me.i2cAddSelRightShifted.TabIndex = 11
-        Me.i2cAddSelRightShifted.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'i2cAddSelRaw
         '
@@ -770,7 +766,6 @@ Partial Class frmUSB
         Me.i2cAddSelRaw.Name = "i2cAddSelRaw"
         Me.i2cAddSelRaw.Size = New System.Drawing.Size(44, 20)
         Me.i2cAddSelRaw.TabIndex = 12
-        Me.i2cAddSelRaw.TextAlign = System.Windows.Forms.HorizontalAlignment.Right
         '
         'i2cButtonReadMultiByte2
         '
@@ -843,9 +838,9 @@ Partial Class frmUSB
         'Bv4HelpButton
         '
         Me.Bv4HelpButton.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.Bv4HelpButton.Location = New System.Drawing.Point(834, 50)
+        Me.Bv4HelpButton.Location = New System.Drawing.Point(834, 45)
         Me.Bv4HelpButton.Name = "Bv4HelpButton"
-        Me.Bv4HelpButton.Size = New System.Drawing.Size(22, 17)
+        Me.Bv4HelpButton.Size = New System.Drawing.Size(24, 21)
         Me.Bv4HelpButton.TabIndex = 19
         Me.Bv4HelpButton.Text = "?"
         Me.Bv4HelpButton.UseVisualStyleBackColor = True
