@@ -288,7 +288,7 @@ Partial Class frmUSB
         '
         Me.VolLimitLabel.AutoSize = True
         Me.VolLimitLabel.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.VolLimitLabel.Location = New System.Drawing.Point(80, 17)
+        Me.VolLimitLabel.Location = New System.Drawing.Point(86, 17)
         Me.VolLimitLabel.Name = "VolLimitLabel"
         Me.VolLimitLabel.Size = New System.Drawing.Size(30, 12)
         Me.VolLimitLabel.TabIndex = 6
@@ -307,7 +307,7 @@ Partial Class frmUSB
         'VolLimit1
         '
         Me.VolLimit1.BackColor = System.Drawing.SystemColors.ControlLightLight
-        Me.VolLimit1.Location = New System.Drawing.Point(130, 31)
+        Me.VolLimit1.Location = New System.Drawing.Point(136, 31)
         Me.VolLimit1.Maximum = New Decimal(New Integer() {9, 0, 0, 0})
         Me.VolLimit1.Name = "VolLimit1"
         Me.VolLimit1.ReadOnly = True
@@ -317,7 +317,7 @@ Partial Class frmUSB
         'VolLimit0
         '
         Me.VolLimit0.BackColor = System.Drawing.SystemColors.ControlLightLight
-        Me.VolLimit0.Location = New System.Drawing.Point(80, 31)
+        Me.VolLimit0.Location = New System.Drawing.Point(86, 31)
         Me.VolLimit0.Maximum = New Decimal(New Integer() {73, 0, 0, 0})
         Me.VolLimit0.Name = "VolLimit0"
         Me.VolLimit0.ReadOnly = True
@@ -338,7 +338,7 @@ Partial Class frmUSB
         '
         Me.VolLimitLabel2.AutoSize = True
         Me.VolLimitLabel2.Font = New System.Drawing.Font("Microsoft Sans Serif", 18.0!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.VolLimitLabel2.Location = New System.Drawing.Point(118, 25)
+        Me.VolLimitLabel2.Location = New System.Drawing.Point(124, 25)
         Me.VolLimitLabel2.Name = "VolLimitLabel2"
         Me.VolLimitLabel2.Size = New System.Drawing.Size(20, 29)
         Me.VolLimitLabel2.TabIndex = 11
