@@ -1315,7 +1315,7 @@ Partial Public Class frmUSB
         '****************** to treat Magnetic declination configuration *************************
         Dim dx As UInt16
         dx = confblock(68)
-        If dx > 9999 Then dx = 9999
+        If (dx And &H7FFF) > 9999 Then dx = (dx And &H8000) + 9999
 
         If (dx And &H8000) Then
             Dim dxs As Int32
@@ -1331,7 +1331,7 @@ Partial Public Class frmUSB
         Dim dxx As Int32
         ' The remainder is hundredths of a degree, and times 0.6 converts it to minutes. Example:
         ' 1250 gives 12 degrees and 50 hundredths, which is 30 minutes.
-        dxx = (dx And &H7FFF) - Fix(MagDdegrees.Value * 100)
+        dxx = (dx And &H7FFF) - Fix(Math.Abs(MagDdegrees.Value) * 100)
         dxx = dxx * 0.6
         If dxx < 0 Then dxx = dxx * (-1)
         If dxx > 59 Then dxx = 59

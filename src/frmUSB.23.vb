@@ -246,7 +246,7 @@ nix:
     ''' Each port picture handler swaps the image, hides Label60/61/96/97 and sets the group title
     ''' to the port number.
     ''' </summary>
-    Private Sub Label23_Click(sender As Object, e As EventArgs) Handles Label23.Click
+    Private Sub Label23_Click(sender As Object, e As EventArgs) Handles Label23.Click, Label23.MouseHover
 
         S32view.Image = My.Resources.One2
         Label60.Visible = False
@@ -257,7 +257,7 @@ nix:
 
     End Sub
 
-    Private Sub Label22_Click(sender As Object, e As EventArgs) Handles Label22.Click
+    Private Sub Label22_Click(sender As Object, e As EventArgs) Handles Label22.Click, Label22.MouseHover
 
         S32view.Image = My.Resources.Two2
         Label60.Visible = False
@@ -268,7 +268,7 @@ nix:
 
     End Sub
 
-    Private Sub Label10_Click(sender As Object, e As EventArgs) Handles Label10.Click
+    Private Sub Label10_Click(sender As Object, e As EventArgs) Handles Label10.Click, Label10.MouseHover
 
         S32view.Image = My.Resources.Three
         Label60.Visible = False
@@ -279,7 +279,7 @@ nix:
 
     End Sub
 
-    Private Sub Label9_Click(sender As Object, e As EventArgs) Handles Label9.Click
+    Private Sub Label9_Click(sender As Object, e As EventArgs) Handles Label9.Click, Label9.MouseHover
 
         S32view.Image = My.Resources.Four
         Label60.Visible = False
@@ -290,7 +290,7 @@ nix:
 
     End Sub
 
-    Private Sub Label27_Click(sender As Object, e As EventArgs) Handles Label27.Click
+    Private Sub Label27_Click(sender As Object, e As EventArgs) Handles Label27.Click, Label27.MouseHover
 
         S32view.Image = My.Resources.Five
         Label60.Visible = False
@@ -439,7 +439,7 @@ nix:
 
     End Sub
 
-    Private Sub PS32webArrow_Click(sender As Object, e As EventArgs)
+    Private Sub PS32webArrow_Click(sender As Object, e As EventArgs) Handles S32webArrow.Click
 
         If language = "EN" Then System.Diagnostics.Process.Start("http://vendor.example/s32/s32-en") Else System.Diagnostics.Process.Start("http://vendor.example/s32-de")
 
@@ -451,14 +451,14 @@ nix:
 
     End Sub
 
-    Private Sub Label26_Click(sender As Object, e As EventArgs) Handles Label26.Click
+    Private Sub Label26_Click(sender As Object, e As EventArgs) Handles Label26.Click, Label26.MouseHover
 
         S32view.Image = My.Resources.Six
         GBs32.Text = "VIEW  Port 6"
 
     End Sub
 
-    Private Sub Label25_Click(sender As Object, e As EventArgs) Handles Label25.Click
+    Private Sub Label25_Click(sender As Object, e As EventArgs) Handles Label25.Click, Label25.MouseHover
 
         S32view.Image = My.Resources.Seven
         Label60.Visible = False
@@ -768,7 +768,7 @@ nix:
     ''' <summary>
     ''' MBhandling shows extMBstr, so the text must be set before the call.
     ''' </summary>
-    Private Sub SBbutton_Click(sender As Object, e As EventArgs)
+    Private Sub SBbutton_Click(sender As Object, e As EventArgs) Handles SBbutton.Click
 
         If language = "EN" Then
             extMBstr = "Pitot SM#2560/2565: There is a solder bridge at the sensor (to be used with 5.0V sensor supply voltage only):" & vbLf & _

@@ -53,7 +53,7 @@ Partial Public Class frmUSB
 
 	'--- SERVER IP ---
 	'----------------
-	Private Sub srvIPbutton_Click(sender As Object, e As EventArgs)
+	Private Sub srvIPbutton_Click(sender As Object, e As EventArgs) Handles srvIPbutton.Click
 		' srvipRunning keeps a second ServerIP window from opening until srvIPoutcome clears it.
 		If (srvipRunning = False) Then
 			' JLip must hold at least three dots, or array(3) is out of range. The limit of 4
@@ -102,7 +102,7 @@ Partial Public Class frmUSB
 	
 	
 	
-	Private Sub Bv4Abutton_Click(sender As Object, e As EventArgs)
+	Private Sub Bv4Abutton_Click(sender As Object, e As EventArgs) Handles Bv4Abutton.Click
 		If (Bv4A = False) Then
 			Bv4A = True
 			Bv4Abutton.BackColor = Color.Lawngreen
@@ -117,7 +117,7 @@ Partial Public Class frmUSB
 
 	'--- BV4 HELP WINDOW ---
 	'-----------------------
-	Private Sub Bv4HelpButton_Click(sender As Object, e As EventArgs)
+	Private Sub Bv4HelpButton_Click(sender As Object, e As EventArgs) Handles Bv4HelpButton.Click
 		If (Bv4HelpRunning = False) Then
 			Bv4HelpRunning = True
 			Bv4HelpActive = True
@@ -182,7 +182,7 @@ Partial Public Class frmUSB
 		CorrecUnregSensorSlot()
 	End Sub
 
-	Private Sub T18MZbutton_Click(sender As Object, e As EventArgs)
+	Private Sub T18MZbutton_Click(sender As Object, e As EventArgs) Handles T18MZbutton.Click
 		If (T18MZ = False) Then
 			T18MZ = True
 			T18MZbutton.BackColor = Color.Lawngreen
