@@ -14,18 +14,11 @@ Public Class HandlerTests
         Ui.CallMethod(m, "GetConfig")
     End Sub
 
-    ' TEMP until the designer parts land
-    Private Shared Sub Configure(m As frmUSB)
-        CType(Ui.GetField(m, "TZbox"), ComboBox).Items.AddRange({"0 GMT", "+5", "-5"})
-        CType(Ui.GetField(m, "SRXLrrxSysmode"), ComboBox).Items.AddRange({"2048 DSM2", "2048 DSMS", "2048 DSMX"})
-        m.MagDdegrees.Minimum = -99 : m.nazaLdistance.Maximum = 9999 : m.nazaLalt.Maximum = 999
-    End Sub
-
     <Fact>
     Public Sub NazaAndGpsSettingsReadBackAsSet()
         Ui.Run(Sub()
                    Dim m As frmUSB = Ui.Main
-                   m.Show() : Configure(m)
+                   m.Show()
                    Dim tz As ComboBox = Ui.GetField(m, "TZbox")
                    tz.Text = "+5"
                    Click(m.DSTbutton)
@@ -54,7 +47,7 @@ Public Class HandlerTests
     Public Sub TelemetryOptionsReadBackAsSet()
         Ui.Run(Sub()
                    Dim m As frmUSB = Ui.Main
-                   m.Show() : Configure(m)
+                   m.Show()
                    Dim sysmode As ComboBox = Ui.GetField(m, "SRXLrrxSysmode")
                    Click(m.SRXLrrxButton)
                    sysmode.Text = "2048 DSMS"
