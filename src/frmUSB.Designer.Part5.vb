@@ -390,7 +390,6 @@ Partial Class frmUSB
         Me.GroupBox1.Controls.Add(Me.TestRepoButton4)
         Me.GroupBox1.Controls.Add(Me.TestRepoButton3)
         Me.GroupBox1.Controls.Add(Me.TestRepoButton2)
-        Me.GroupBox1.Controls.Add(Me.DRAG)
         Me.GroupBox1.Controls.Add(Me.i2cEnableButton)
         Me.GroupBox1.Location = New System.Drawing.Point(410, 512)
         Me.GroupBox1.Name = "GroupBox1"
@@ -528,7 +527,7 @@ Partial Class frmUSB
         'DRAG
         '
         Me.DRAG.Font = New System.Drawing.Font("Microsoft Sans Serif", 6.75!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.DRAG.Location = New System.Drawing.Point(298, 16)
+        Me.DRAG.Location = New System.Drawing.Point(860, 10)
         Me.DRAG.Name = "DRAG"
         Me.DRAG.Size = New System.Drawing.Size(52, 24)
         Me.DRAG.TabIndex = 12
@@ -959,7 +958,7 @@ Partial Class frmUSB
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.ClientSize = New System.Drawing.Size(1006, 566)
+        Me.ClientSize = New System.Drawing.Size(1006, 512)
         Me.Controls.Add(Me.REPLUG)
         Me.Controls.Add(Me.GroupESC)
         Me.Controls.Add(Me.GBnaza)
@@ -975,6 +974,7 @@ Partial Class frmUSB
         Me.Controls.Add(Me.WelcomeButton)
         Me.Controls.Add(Me.GBr2)
         Me.Controls.Add(Me.GroupBox1)
+        Me.Controls.Add(Me.DRAG)
         Me.Controls.Add(Me.nazaGBsensors)
         Me.Controls.Add(Me.ExtraHint)
         Me.Controls.Add(Me.GBi2ctester)
