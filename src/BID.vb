@@ -405,6 +405,7 @@ Public Class BID
             BOCcycles.Text = frmUSB.BOCcycles.ToString
             BOCtimestamp.Text = frmUSB.BOCtimestamp
             '
+            frmUSB.transSblock(71) = frmUSB.BOCsetup1   'the tag's setup bits, which the flags below mirror
             If (frmUSB.BOCsetup1 And &H8) = &H8 Then ' full manual set -> different limits
                 MAN = True
                 BmanLimit.BackColor = Color.LawnGreen

@@ -418,7 +418,7 @@ Public Class CVSBID
     ''' values, and Quit does not restore them.
     ''' </summary>
     Private Sub Quit_Click(sender As Object, e As EventArgs) Handles Quit.Click
-        frmUSB.CVSoutcome()
+        BID.CVSBIDoutcome()
         Me.Close()
     End Sub
 End Class

@@ -36,7 +36,6 @@ Public Class FUThelp
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
-        BID.BIDhelpDEdone()
         frmUSB.FUThelpdone()
         Me.Close()
     End Sub
