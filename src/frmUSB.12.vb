@@ -371,7 +371,7 @@ Partial Public Class frmUSB
 
                 Using cfile1 As System.IO.FileStream = New System.IO.FileStream(filame, System.IO.FileMode.Open, System.IO.FileAccess.Read)
                     fsize = cfile1.Length
-                    cfile1.Read(conffile, 0, fsize)
+                    cfile1.Read(conffile, 0, Math.Min(fsize, conffile.Length))
                     cfile1.Close()
                 End Using
 
@@ -423,6 +423,7 @@ Partial Public Class frmUSB
         ' The last word is always overwritten with this fixed value, so whatever confblock held in
         ' word &H7B is never saved.
         confblock(&H7B) = &HCA91
+        confblock(12) = ((ESCtype And 255) * 256) + (TELtype And 255)
 
         ' The words are stored high byte first, the same layout ReadConfigfile expects.
         For ctr = 0 To &H7B

@@ -548,6 +548,8 @@ Partial Public Class frmUSB
                 ESC.Text = "Scorpion Tribunus"
             Case 60
                 ESC.Text = "PixHawk PX4"
+            Case 20
+                ESC.Text = "C200 (current sensor standalone)"
             Case 0
                 ESC.Text = "none"
             Case Else
@@ -560,8 +562,8 @@ Partial Public Class frmUSB
         Dim i4 As Int16
         Dim vfrac As UInt16
         CONF28 = confblock(3)
-        ' Codes 3 to 7 show none.
-        Select Case CONF28 And &H7
+        ' Code 3 shows none.
+        Select Case CONF28 And &H3
             Case 0
                 tempSENSORs.Text = "none"
             Case 1
@@ -704,8 +706,7 @@ Partial Public Class frmUSB
         End If
         Dim psel As UInt16
         ' psel combines bits 12-13 with bit 2 adding 8. Example: bits 12-13 = 1 and bit 2 set give
-        ' 9, which is pitot2. Bit 2 is also in the temperature field, so a set bit gives a
-        ' temperature code of 4 or more.
+        ' 9, which is pitot2. The temperature type keeps to bits 0-1.
         psel = (CONF28 >> 12) And 3
         If (CONF28 And 4) Then psel += 8
 
@@ -858,7 +859,7 @@ Partial Public Class frmUSB
 
         ' With no temperature sensor all three limits are zeroed. With analog sensors only T1
         ' keeps its value.
-        Select Case CONF28 And &H7
+        Select Case CONF28 And &H3
             Case 0
                 T1select.Value = 0
                 T2select.Value = 0
@@ -945,41 +946,41 @@ Partial Public Class frmUSB
             End If
         Next ii
 
-        ' The text boxes show myMPXaddr, the copy taken before duplicates were marked.
+        ' The text boxes show myMPXaddr, the copy taken before duplicates were marked, 16 as "-".
         For i = 0 To 15
             Select Case i
                 Case 0
-                    MPXubat.Text = myMPXaddr(i).ToString
+                    MPXubat.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
                 Case 1
-                    MPXimot.Text = myMPXaddr(i).ToString
+                    MPXimot.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
                 Case 2
-                    MPXrpmu.Text = myMPXaddr(i).ToString
+                    MPXrpmu.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
                 Case 3
-                    MPXtpa.Text = myMPXaddr(i).ToString
+                    MPXtpa.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
                 Case 4
-                    MPXcapa.Text = myMPXaddr(i).ToString
+                    MPXcapa.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
                 Case 5
-                    MPXubec.Text = myMPXaddr(i).ToString
+                    MPXubec.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
                 Case 6
-                    MPXibec.Text = myMPXaddr(i).ToString
+                    MPXibec.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
                 Case 7
-                    MPXTHR.Text = myMPXaddr(i).ToString
+                    MPXTHR.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
                 Case 8
-                    MPXPWM.Text = myMPXaddr(i).ToString
+                    MPXPWM.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
                 Case 9
-                    MPXrpmM.Text = myMPXaddr(i).ToString
+                    MPXrpmM.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
                 Case 10
-                    MPXerpm.Text = myMPXaddr(i).ToString
+                    MPXerpm.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
                 Case 11
-                    MPXt1.Text = myMPXaddr(i).ToString
+                    MPXt1.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
                 Case 12
-                    MPXt2.Text = myMPXaddr(i).ToString
+                    MPXt2.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
                 Case 13
-                    MPXt3.Text = myMPXaddr(i).ToString
+                    MPXt3.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
                 Case 14
-                    MPXt4.Text = myMPXaddr(i).ToString
+                    MPXt4.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
                 Case 15
-                    MPXt5.Text = myMPXaddr(i).ToString
+                    MPXt5.Text = If(myMPXaddr(i) = 16, "-", myMPXaddr(i).ToString)
             End Select
         Next
 

@@ -33,7 +33,7 @@ Partial Public Class frmUSB
             AlarmLinesBox.Top = ALARMLINEStop
 
             GBs32.Visible = True
-            If SpeedSensor.Text.Contains("p") Then   ' Pitot sensor's displayed value contains "p"
+            If SpeedSensor.Text.StartsWith("P") Then   ' every pitot item starts with "P"
                 GBPitotCal.Visible = True
             Else
                 GBPitotCal.Visible = False
@@ -584,9 +584,9 @@ Partial Public Class frmUSB
                 Bv4HelpButton.Visible = True
                 AlarmLinesBox.Visible = True
             End If
-            ' This uses the same "p" test as the show-all view to decide whether the Pitot
+            ' This uses the same pitot test as the show-all view to decide whether the Pitot
             ' calibration panel is shown.
-            If SpeedSensor.Text.Contains("p") Then
+            If SpeedSensor.Text.StartsWith("P") Then
                 GBPitotCal.Visible = True
             Else
                 GBPitotCal.Visible = False

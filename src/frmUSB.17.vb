@@ -498,7 +498,7 @@ Partial Public Class frmUSB
         If usePT1000 Then
             Dim tempdiv As UInt16 = T1select.Value \ 255
             If tempdiv > 3 Then tempdiv = 3
-            Lt1Max = CInt(T1select.Value - (tempdiv * 255))
+            Lt1Max = CInt(Lt1Max - (tempdiv * 255))
             ' Packs the PT1000 limit as magnitude plus a multiple of 255 in bits 9-10. For
             ' example, 600 gives tempdiv 2 and remainder 90, so the word becomes 90 + 2*512 = 1114
             ' plus the kept bits. tempdiv is capped at 3 because two bits hold only 0..3.
@@ -515,9 +515,9 @@ Partial Public Class frmUSB
 
     Private Sub T1gt_CheckedChanged(sender As Object, e As EventArgs) Handles T1gt.CheckedChanged
 
-        ' &H80FF keeps the sign bit and the magnitude byte, and bit 8 then records the direction
-        ' (set means "less than").
-        Dim tempT1Sel As UInt16 = confblock(17) And &H80FF
+        ' &H86FF keeps the sign bit, the PT1000 multiple (bits 9-10) and the magnitude byte, and
+        ' bit 8 then records the direction (set means "less than").
+        Dim tempT1Sel As UInt16 = confblock(17) And &H86FF
 
         If T1gt.Checked Then
             T1lt.Checked = False
@@ -530,7 +530,7 @@ Partial Public Class frmUSB
     End Sub
 
     Private Sub T1lt_CheckedChanged(sender As Object, e As EventArgs) Handles T1lt.CheckedChanged
-        Dim tempT1Sel As UInt16 = confblock(17) And &H80FF
+        Dim tempT1Sel As UInt16 = confblock(17) And &H86FF
         If T1lt.Checked Then
             T1gt.Checked = False
             confblock(17) = tempT1Sel + 256

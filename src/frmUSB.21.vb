@@ -673,8 +673,8 @@ Partial Public Class frmUSB
         If OcentrePlus Then confblock(116) = money + 1 Else confblock(116) = money
 
         If disablePitot = True Then
-            ' Only the exact label "pitot+GPS" keeps GPS. Every other label becomes "none".
-            If SpeedSensor.Text = "pitot+GPS" Then SpeedSensor.Text = "GPS" Else SpeedSensor.Text = "none"
+            ' A pitot+GPS item keeps GPS. Every other label becomes "none".
+            If SpeedSensor.Text.EndsWith("+GPS") Then SpeedSensor.Text = "GPS" Else SpeedSensor.Text = "none"
         End If
 
         ' Runs after the speed-sensor label has been changed above.
@@ -828,8 +828,7 @@ Partial Public Class frmUSB
                            "No free pin for that." + vbLf + _
                            "Line deselected")
                 End If
-                NumberOfAlarmlines.Value = 0
-                FirstAlineType.Enabled = False
+                NumberOfAlarmlines.Value = 1
             End If
 
             If Osig = False Then 'prefer assigning this alarm line to the OPT

@@ -717,7 +717,7 @@ Partial Public Class frmUSB
         If usePT1000 Then confblock(122) = confblock(122) + &H20
 
         'Configure S32 sensor "TEMP":
-        confblock(3) = confblock(3) And &HFFF8 'case compatibility
+        confblock(3) = confblock(3) And &HFFFC 'case compatibility
         Select Case Tsensor
             Case 0
                 confblock(3) = confblock(3) 'nothing more to do

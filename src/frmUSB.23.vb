@@ -370,8 +370,8 @@ nix:
             Bv4HelpButton.Visible = True
             AlarmLinesBox.Visible = True
         End If
-        ' Pitot calibration is shown only when the speed sensor name contains "p".
-        If SpeedSensor.Text.Contains("p") Then GBPitotCal.Visible = True Else GBPitotCal.Visible = False
+        ' Pitot calibration is shown only when the speed sensor item starts with "P" (a pitot).
+        If SpeedSensor.Text.StartsWith("P") Then GBPitotCal.Visible = True Else GBPitotCal.Visible = False
         GBalarms.Visible = True
         GButilization.Visible = True
         GBusage.Visible = True
@@ -454,6 +454,10 @@ nix:
     Private Sub Label26_Click(sender As Object, e As EventArgs) Handles Label26.Click
 
         S32view.Image = My.Resources.Six
+        Label60.Visible = False
+        Label61.Visible = False
+        Label96.Visible = False
+        Label97.Visible = False
         GBs32.Text = "VIEW  Port 6"
 
     End Sub

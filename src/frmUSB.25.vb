@@ -231,15 +231,15 @@ Partial Public Class frmUSB
                         s10 = 21
                     Case 9
                         s1 = 9
-                        s2 = 11
-                        s3 = 12
-                        s4 = 13
-                        s5 = 14
-                        s6 = 15
-                        s7 = 16
-                        s8 = 19
-                        s9 = 20
-                        s10 = 21
+                        s2 = 12
+                        s3 = 13
+                        s4 = 14
+                        s5 = 15
+                        s6 = 16
+                        s7 = 17
+                        s8 = 20
+                        s9 = 21
+                        s10 = 24
                     Case 10 ', slot10//13, Slot11//14, Slot12//15, Slot13//16, Slot14//17, Slot15//18, Slot16//21,
                         s1 = 10
                         s2 = 13

@@ -353,7 +353,7 @@ Partial Public Class frmUSB
         fertsch = 0
         readconfrunning = True
 
-        If SpeedSensor.Text.Contains("p") Then
+        If SpeedSensor.Text.StartsWith("P") Then
             GBPitotCal.Visible = True
         Else
             GBPitotCal.Visible = False

@@ -109,8 +109,8 @@ Partial Public Class frmUSB
 
         If SA Then
             GBnaza.Visible = False
-            ' A speed sensor name containing "p" shows the pitot calibration group.
-            If SpeedSensor.Text.Contains("p") Then GBPitotCal.Visible = True Else GBPitotCal.Visible = False
+            ' A pitot item (starting with "P") shows the pitot calibration group.
+            If SpeedSensor.Text.StartsWith("P") Then GBPitotCal.Visible = True Else GBPitotCal.Visible = False
             GBrpm.Visible = True
         End If
 

@@ -579,7 +579,7 @@ Partial Public Class frmUSB
 
         readconfrunning = True
 
-        If SpeedSensor.Text.Contains("p") Then GBPitotCal.Visible = True Else GBPitotCal.Visible = False
+        If SpeedSensor.Text.StartsWith("P") Then GBPitotCal.Visible = True Else GBPitotCal.Visible = False
         GBlogging.Visible = True
     End Sub
     Public Sub BIDr()
