@@ -1,0 +1,236 @@
+Imports System.IO
+Imports System.Reflection
+
+' The setup round trip: what a choice stores in confblock, what a file or a read gives back.
+Public Class SetupRuleTests
+
+    Private Shared Function Shown() As frmUSB
+        Dim m As frmUSB = Ui.Main
+        m.Show()
+        Ui.Pump(200)
+        Return m
+    End Function
+
+    ' Picks an item as a user does; adds it first where the designer has not given it yet.
+    Private Shared Sub Pick(box As ComboBox, item As String)
+        If Not box.Items.Contains(item) Then box.Items.Add(item)
+        box.SelectedItem = item
+    End Sub
+
+    ' Answers the modal boxes body opens, as a user would: a file dialog takes the name set on it
+    ' before, a message box is read and closed. Returns the messages.
+    Private Shared Function Answering(body As Action) As List(Of String)
+        Dim said As New List(Of String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   Dim text = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                   If text IsNot Nothing Then said.Add(CStr(text.GetValue(f))) : f.Close() Else CType(f.AcceptButton, Button).PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            body()
+        Finally
+            t.Dispose()
+        End Try
+        Return said
+    End Function
+
+    Private Shared Function TempFile() As String
+        Return Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".pdf")
+    End Function
+
+    ' --- speed sensor ---
+
+    <Fact>
+    Public Sub PickingAPitotShowsItsCalibrationGroup()
+        Ui.Run(Sub()
+                   Dim m = Shown()
+                   Ui.SetField(m, "SDloaded", True)
+                   Answering(Sub() m.SpeedSensor.Text = "P1-3")
+                   Ui.CallMethod(m, "showall_Click", m, EventArgs.Empty)
+                   Assert.True(m.GBPitotCal.Visible)
+                   Answering(Sub() m.SpeedSensor.Text = "GPS")
+                   Ui.CallMethod(m, "showall_Click", m, EventArgs.Empty)
+                   Assert.False(m.GBPitotCal.Visible)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PitotPlusGpsWithoutAPinKeepsItsGps()
+        Ui.Run(Sub()
+                   Dim m = Shown()
+                   Ui.SetField(m, "ESCtype", 4)     ' Castle Creations takes the whole OPT port
+                   Dim said = Answering(Sub() m.SpeedSensor.Text = "P0-3+GPS")
+                   Assert.Contains(said, Function(s) s.Contains("Sensor deselected"))
+                   Assert.Equal("GPS", m.SpeedSensor.Text)
+                   Assert.NotEqual(0, CInt(Ui.GetField(m, "GPS")))
+               End Sub)
+    End Sub
+
+    ' --- GetConfig decoding ---
+
+    <Fact>
+    Public Sub UnassignedMultiplexSlotReadsAsDash()
+        Ui.Run(Sub()
+                   Dim m = Shown()
+                   m.MPXubat.Items.AddRange(If(m.MPXubat.Items.Count = 0, m.MPXt5.Items.Cast(Of Object).ToArray(), {}))
+                   m.MPXubat.Text = "5"
+                   Dim confblock = CType(Ui.GetField(m, "confblock"), UShort())
+                   confblock(12) = 1                 ' Multiplex telemetry
+                   confblock(31) = 16
+                   Answering(Sub() Ui.CallMethod(m, "GetConfig"))
+                   Assert.Equal("-", m.MPXubat.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub P1PitotWithAnalogSensorSurvivesSaveAndRead()
+        Ui.Run(Sub()
+                   Dim m = Shown()
+                   Dim f = TempFile()
+                   Answering(Sub()
+                                 m.SpeedSensor.Text = "P1-3"
+                                 m.tempSENSORs.Text = "analog"
+                                 m.wfile.FileName = f
+                                 Ui.CallMethod(m, "WriteConfigfile")
+                                 m.cfile.FileName = f
+                                 Ui.CallMethod(m, "ReadConfigfile")
+                             End Sub)
+                   File.Delete(f)
+                   Assert.Equal("P1-3", m.SpeedSensor.Text)
+                   Assert.Equal("analog", m.tempSENSORs.Text)
+               End Sub)
+    End Sub
+
+    ' --- file read/write ---
+
+    <Fact>
+    Public Sub StandaloneC200SavedToAFileReadsBack()
+        Ui.Run(Sub()
+                   Dim m = Shown()
+                   Dim f = TempFile()
+                   Answering(Sub()
+                                 Pick(m.ESC, "C200 (current sensor standalone)")
+                                 m.wfile.FileName = f
+                                 Ui.CallMethod(m, "WriteConfigfile")
+                                 Pick(m.ESC, "none")
+                                 m.cfile.FileName = f
+                                 Ui.CallMethod(m, "ReadConfigfile")
+                             End Sub)
+                   File.Delete(f)
+                   Assert.Equal("C200 (current sensor standalone)", m.ESC.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FileHoldsTheEscTypeAfterHWv460Toggle()
+        Ui.Run(Sub()
+                   Dim m = Shown()
+                   Dim f = TempFile()
+                   Answering(Sub()
+                                 Pick(m.ESC, "Hobbywing Platinum v4")
+                                 Ui.CallMethod(m, "HWv460_Click", m, EventArgs.Empty)
+                                 m.wfile.FileName = f
+                                 Ui.CallMethod(m, "WriteConfigfile")
+                             End Sub)
+                   Assert.Equal(15, File.ReadAllBytes(f)(24))       ' confblock(12) high byte
+                   Answering(Sub()
+                                 m.cfile.FileName = f
+                                 Ui.CallMethod(m, "ReadConfigfile")
+                             End Sub)
+                   File.Delete(f)
+                   Assert.True(CBool(Ui.GetField(m, "HW460")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TooLargeFileGivesWrongFileSize()
+        Ui.Run(Sub()
+                   Dim m = Shown()
+                   Dim f = TempFile()
+                   File.WriteAllBytes(f, New Byte(299) {})
+                   m.cfile.FileName = f
+                   Dim said = Answering(Sub() Ui.CallMethod(m, "ReadConfigfile"))
+                   File.Delete(f)
+                   Assert.Contains(said, Function(s) s.EndsWith("Wrong file size!"))
+               End Sub)
+    End Sub
+
+    ' --- S.Bus2 planning ---
+
+    <Fact>
+    Public Sub TenSensorPlanFromSlot9KeepsThePatternSpacing()
+        Ui.Run(Sub()
+                   Dim m = Shown()
+                   Ui.SetField(m, "SBUSman", True)
+                   Ui.SetField(m, "FUT10", True)
+                   m.SBUSmanESC1.Value = 9
+                   Dim slots = CType(Ui.GetField(m, "SBreg_myslot"), Byte())
+                   Assert.Equal(New Byte() {9, 12, 13, 14, 15, 16, 17, 20, 21, 24}, slots.Take(10).ToArray())
+               End Sub)
+    End Sub
+
+    ' --- alarm lines ---
+
+    <Fact>
+    Public Sub SecondAlarmLineWithoutAPinDropsOnlyItself()
+        Ui.Run(Sub()
+                   Dim m = Shown()
+                   Ui.SetField(m, "ESCtype", 4)     ' OPT taken
+                   Ui.SetField(m, "TELtype", 6)     ' and COM with it
+                   Ui.SetField(m, "SDloaded", True)
+                   Ui.CallMethod(m, "showall_Click", m, EventArgs.Empty)
+                   Dim said = Answering(Sub()
+                                            m.tempSENSORs.Text = "analog"   ' leaves one free pin
+                                            m.T1select.Value = 50           ' an alarm for the lines
+                                            m.NumberOfAlarmlines.Value = 2
+                                        End Sub)
+                   Assert.Contains(said, Function(s) s.StartsWith("Alarm Line #2"))
+                   Assert.Equal(1D, m.NumberOfAlarmlines.Value)
+                   Assert.NotEqual(0, CInt(Ui.GetField(m, "Aline1Pin")))
+               End Sub)
+    End Sub
+
+    ' --- port views ---
+
+    <Fact>
+    Public Sub Port6PhotoHidesTheView3Labels()
+        Ui.Run(Sub()
+                   Dim m = Shown()
+                   Ui.SetField(m, "SDloaded", True)
+                   Ui.CallMethod(m, "showall_Click", m, EventArgs.Empty)
+                   Ui.SetField(m, "HelpMe", 2)
+                   Ui.CallMethod(m, "S32view_Click", m, EventArgs.Empty)
+                   Assert.True(m.Label60.Visible)
+                   Ui.CallMethod(m, "Label26_Click", m, EventArgs.Empty)
+                   Assert.False(m.Label60.Visible Or m.Label61.Visible Or m.Label96.Visible Or m.Label97.Visible)
+               End Sub)
+    End Sub
+
+    ' --- temperature limits ---
+
+    <Fact>
+    Public Sub NegativePT1000LimitIsStoredAsSignAndMagnitude()
+        Ui.Run(Sub()
+                   Dim m = Shown()
+                   Answering(Sub() m.tempSENSORs.Text = "analog/PT")
+                   m.T1select.Value = -20
+                   Dim confblock = CType(Ui.GetField(m, "confblock"), UShort())
+                   Assert.Equal(&H8000 + 20, confblock(17) And &H86FF)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TogglingT1DirectionKeepsThePT1000Multiple()
+        Ui.Run(Sub()
+                   Dim m = Shown()
+                   Answering(Sub() m.tempSENSORs.Text = "analog/PT")
+                   m.T1select.Value = 600
+                   m.T1lt.Checked = Not m.T1lt.Checked
+                   Answering(Sub() Ui.CallMethod(m, "GetConfig"))
+                   Assert.Equal(600D, m.T1select.Value)
+               End Sub)
+    End Sub
+End Class
