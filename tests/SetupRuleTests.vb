@@ -11,10 +11,24 @@ Public Class SetupRuleTests
         Return m
     End Function
 
-    ' Picks an item as a user does; adds it first where the designer has not given it yet.
-    Private Shared Sub Pick(box As ComboBox, item As String)
-        If Not box.Items.Contains(item) Then box.Items.Add(item)
-        box.SelectedItem = item
+    ' Shows the main window once the stand-in S32 is connected and its setup read.
+    Private Shared Function Connected() As frmUSB
+        S32Device.Reset()
+        Dim m As frmUSB = Ui.Main
+        m.Show()
+        Assert.True(Ui.WaitFor(Function() m.USBstat.Text = "Connected" AndAlso m.ReadButton.Enabled, 30000))
+        Return m
+    End Function
+
+    ' Save to the S32, let undo alter the screen, then Read.
+    Private Shared Sub SaveAndRead(m As frmUSB, undo As Action)
+        Answering(Sub()
+                      Ui.CallMethod(m, "SaveButton_Click", m.SaveButton, EventArgs.Empty)
+                      Assert.True(Ui.WaitFor(Function() m.ReadButton.Enabled AndAlso Not CBool(Ui.GetField(m, "writeconfrunning"))))
+                      undo()
+                      Ui.CallMethod(m, "ReadButton_Click", m.ReadButton, EventArgs.Empty)
+                      Assert.True(Ui.WaitFor(Function() m.ReadButton.Enabled))
+                  End Sub)
     End Sub
 
     ' Answers the modal boxes body opens, as a user would: a file dialog takes the name set on it
@@ -75,7 +89,6 @@ Public Class SetupRuleTests
     Public Sub UnassignedMultiplexSlotReadsAsDash()
         Ui.Run(Sub()
                    Dim m = Shown()
-                   m.MPXubat.Items.AddRange(If(m.MPXubat.Items.Count = 0, m.MPXt5.Items.Cast(Of Object).ToArray(), {}))
                    m.MPXubat.Text = "5"
                    Dim confblock = CType(Ui.GetField(m, "confblock"), UShort())
                    confblock(12) = 1                 ' Multiplex telemetry
@@ -88,41 +101,31 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub P1PitotWithAnalogSensorSurvivesSaveAndRead()
         Ui.Run(Sub()
-                   Dim m = Shown()
-                   Dim f = TempFile()
+                   Dim m = Connected()
                    Answering(Sub()
                                  m.SpeedSensor.Text = "P1-3"
                                  m.tempSENSORs.Text = "analog"
-                                 m.wfile.FileName = f
-                                 Ui.CallMethod(m, "WriteConfigfile")
-                                 m.cfile.FileName = f
-                                 Ui.CallMethod(m, "ReadConfigfile")
                              End Sub)
-                   File.Delete(f)
+                   SaveAndRead(m, Sub()
+                                      m.SpeedSensor.Text = "none"
+                                      m.tempSENSORs.Text = "digital"
+                                  End Sub)
                    Assert.Equal("P1-3", m.SpeedSensor.Text)
                    Assert.Equal("analog", m.tempSENSORs.Text)
                End Sub)
     End Sub
 
-    ' --- file read/write ---
-
     <Fact>
-    Public Sub StandaloneC200SavedToAFileReadsBack()
+    Public Sub StandaloneC200SavedReadsBack()
         Ui.Run(Sub()
-                   Dim m = Shown()
-                   Dim f = TempFile()
-                   Answering(Sub()
-                                 Pick(m.ESC, "C200 (current sensor standalone)")
-                                 m.wfile.FileName = f
-                                 Ui.CallMethod(m, "WriteConfigfile")
-                                 Pick(m.ESC, "none")
-                                 m.cfile.FileName = f
-                                 Ui.CallMethod(m, "ReadConfigfile")
-                             End Sub)
-                   File.Delete(f)
+                   Dim m = Connected()
+                   Answering(Sub() m.ESC.Text = "C200 (current sensor standalone)")
+                   SaveAndRead(m, Sub() m.ESC.Text = "none")
                    Assert.Equal("C200 (current sensor standalone)", m.ESC.Text)
                End Sub)
     End Sub
+
+    ' --- file read/write ---
 
     <Fact>
     Public Sub FileHoldsTheEscTypeAfterHWv460Toggle()
@@ -130,7 +133,7 @@ Public Class SetupRuleTests
                    Dim m = Shown()
                    Dim f = TempFile()
                    Answering(Sub()
-                                 Pick(m.ESC, "Hobbywing Platinum v4")
+                                 m.ESC.Text = "Hobbywing Platinum v4"
                                  Ui.CallMethod(m, "HWv460_Click", m, EventArgs.Empty)
                                  m.wfile.FileName = f
                                  Ui.CallMethod(m, "WriteConfigfile")
