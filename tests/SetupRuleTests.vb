@@ -4,13 +4,6 @@ Imports System.Reflection
 ' The setup round trip: what a choice stores in confblock, what a file or a read gives back.
 Public Class SetupRuleTests
 
-    Private Shared Function Shown() As frmUSB
-        Dim m As frmUSB = Ui.Main
-        m.Show()
-        Ui.Pump(200)
-        Return m
-    End Function
-
     ' Shows the main window once the stand-in S32 is connected and its setup read.
     Private Shared Function Connected() As frmUSB
         S32Device.Reset()
@@ -60,8 +53,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub PickingAPitotShowsItsCalibrationGroup()
         Ui.Run(Sub()
-                   Dim m = Shown()
-                   Ui.SetField(m, "SDloaded", True)
+                   Dim m = Connected()
                    Answering(Sub() m.SpeedSensor.Text = "P1-3")
                    Ui.CallMethod(m, "showall_Click", m, EventArgs.Empty)
                    Assert.True(m.GBPitotCal.Visible)
@@ -74,7 +66,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub PitotPlusGpsWithoutAPinKeepsItsGps()
         Ui.Run(Sub()
-                   Dim m = Shown()
+                   Dim m = Connected()
                    Ui.SetField(m, "ESCtype", 4)     ' Castle Creations takes the whole OPT port
                    Dim said = Answering(Sub() m.SpeedSensor.Text = "P0-3+GPS")
                    Assert.Contains(said, Function(s) s.Contains("Sensor deselected"))
@@ -88,7 +80,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub UnassignedMultiplexSlotReadsAsDash()
         Ui.Run(Sub()
-                   Dim m = Shown()
+                   Dim m = Connected()
                    m.MPXubat.Text = "5"
                    Dim confblock = CType(Ui.GetField(m, "confblock"), UShort())
                    confblock(12) = 1                 ' Multiplex telemetry
@@ -130,7 +122,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub FileHoldsTheEscTypeAfterHWv460Toggle()
         Ui.Run(Sub()
-                   Dim m = Shown()
+                   Dim m = Connected()
                    Dim f = TempFile()
                    Answering(Sub()
                                  m.ESC.Text = "Hobbywing Platinum v4"
@@ -151,7 +143,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub TooLargeFileGivesWrongFileSize()
         Ui.Run(Sub()
-                   Dim m = Shown()
+                   Dim m = Connected()
                    Dim f = TempFile()
                    File.WriteAllBytes(f, New Byte(299) {})
                    m.cfile.FileName = f
@@ -166,7 +158,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub TenSensorPlanFromSlot9KeepsThePatternSpacing()
         Ui.Run(Sub()
-                   Dim m = Shown()
+                   Dim m = Connected()
                    Ui.SetField(m, "SBUSman", True)
                    Ui.SetField(m, "FUT10", True)
                    m.SBUSmanESC1.Value = 9
@@ -180,10 +172,9 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub SecondAlarmLineWithoutAPinDropsOnlyItself()
         Ui.Run(Sub()
-                   Dim m = Shown()
+                   Dim m = Connected()
                    Ui.SetField(m, "ESCtype", 4)     ' OPT taken
                    Ui.SetField(m, "TELtype", 6)     ' and COM with it
-                   Ui.SetField(m, "SDloaded", True)
                    Ui.CallMethod(m, "showall_Click", m, EventArgs.Empty)
                    Dim said = Answering(Sub()
                                             m.tempSENSORs.Text = "analog"   ' leaves one free pin
@@ -201,8 +192,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub Port6PhotoHidesTheView3Labels()
         Ui.Run(Sub()
-                   Dim m = Shown()
-                   Ui.SetField(m, "SDloaded", True)
+                   Dim m = Connected()
                    Ui.CallMethod(m, "showall_Click", m, EventArgs.Empty)
                    Ui.SetField(m, "HelpMe", 2)
                    Ui.CallMethod(m, "S32view_Click", m, EventArgs.Empty)
@@ -217,7 +207,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub NegativePT1000LimitIsStoredAsSignAndMagnitude()
         Ui.Run(Sub()
-                   Dim m = Shown()
+                   Dim m = Connected()
                    Answering(Sub() m.tempSENSORs.Text = "analog/PT")
                    m.T1select.Value = -20
                    Dim confblock = CType(Ui.GetField(m, "confblock"), UShort())
@@ -228,7 +218,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub TogglingT1DirectionKeepsThePT1000Multiple()
         Ui.Run(Sub()
-                   Dim m = Shown()
+                   Dim m = Connected()
                    Answering(Sub() m.tempSENSORs.Text = "analog/PT")
                    m.T1select.Value = 600
                    m.T1lt.Checked = Not m.T1lt.Checked
