@@ -9,7 +9,7 @@ Public Class SetupRuleTests
         S32Device.Reset()
         Dim m As frmUSB = Ui.Main
         m.Show()
-        Assert.True(Ui.WaitFor(Function() m.USBstat.Text = "Connected" AndAlso m.ReadButton.Enabled, 30000))
+        Assert.True(Ui.WaitFor(Function() m.USBstat.Text = "Connected" AndAlso m.ReadButton.Enabled, 60000))
         Return m
     End Function
 

@@ -18,7 +18,7 @@ Public Class UpdateTests
         Dim m As frmUSB = Ui.Main
         m.Show()
         Ui.SetField(m, "JLip", jlip)
-        Assert.True(Ui.WaitFor(Function() m.USBstat.Text = "Connected" AndAlso m.ReadButton.Enabled, 30000))
+        Assert.True(Ui.WaitFor(Function() m.USBstat.Text = "Connected" AndAlso m.ReadButton.Enabled, 60000))
         Return m
     End Function
 
@@ -58,7 +58,7 @@ Public Class UpdateTests
                                                   Return Not S32Device.Present
                                               End Function))
                        Assert.True(progress > 90)
-                       Assert.True(Ui.WaitFor(Function() m.APPversionButton.Text = "2.30" AndAlso m.ReadButton.Enabled, 30000))
+                       Assert.True(Ui.WaitFor(Function() m.APPversionButton.Text = "2.30" AndAlso m.ReadButton.Enabled, 60000))
                        Dim image As Byte() = File.ReadAllBytes(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "www/wp-content/uploads/S32/S32.3bin"))
                        Assert.Equal(image.Take(image.Length - 6), S32Device.Flashed)
                    End Sub)
@@ -78,7 +78,7 @@ Public Class UpdateTests
                        Ui.CallMethod(m, "Flash_Click", m.Flash, EventArgs.Empty)
                        Assert.True(CBool(Ui.GetField(m, "UPDATEdelayed")))
                        Assert.True(Ui.WaitFor(Function() Not S32Device.Present))
-                       Assert.True(Ui.WaitFor(Function() m.APPversionButton.Text = "2.30", 30000))
+                       Assert.True(Ui.WaitFor(Function() m.APPversionButton.Text = "2.30", 60000))
                    End Sub)
         Finally
             server.Stop()

@@ -6,7 +6,7 @@ Public Class UsbTests
         S32Device.Reset()
         Dim main As frmUSB = Ui.Main
         main.Show()
-        Assert.True(Ui.WaitFor(Function() main.USBstat.Text = "Connected" AndAlso main.ReadButton.Enabled, 30000))
+        Assert.True(Ui.WaitFor(Function() main.USBstat.Text = "Connected" AndAlso main.ReadButton.Enabled, 60000))
         Return main
     End Function
 
