@@ -4,15 +4,6 @@ Imports System.Reflection
 ' The setup round trip: what a choice stores in confblock, what a file or a read gives back.
 Public Class SetupRuleTests
 
-    ' Shows the main window once the stand-in S32 is connected and its setup read.
-    Private Shared Function Connected() As frmUSB
-        S32Device.Reset()
-        Dim m As frmUSB = Ui.Main
-        m.Show()
-        Assert.True(Ui.WaitFor(Function() m.USBstat.Text = "Connected" AndAlso m.ReadButton.Enabled, 60000))
-        Return m
-    End Function
-
     ' Save to the S32, let undo alter the screen, then Read.
     Private Shared Sub SaveAndRead(m As frmUSB, undo As Action)
         Answering(Sub()
@@ -53,7 +44,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub PickingAPitotShowsItsCalibrationGroup()
         Ui.Run(Sub()
-                   Dim m = Connected()
+                   Dim m = Ui.Connected()
                    Answering(Sub() m.SpeedSensor.Text = "P1-3")
                    Ui.CallMethod(m, "showall_Click", m, EventArgs.Empty)
                    Assert.True(m.GBPitotCal.Visible)
@@ -66,7 +57,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub PitotPlusGpsWithoutAPinKeepsItsGps()
         Ui.Run(Sub()
-                   Dim m = Connected()
+                   Dim m = Ui.Connected()
                    Ui.SetField(m, "ESCtype", 4)     ' Castle Creations takes the whole OPT port
                    Dim said = Answering(Sub() m.SpeedSensor.Text = "P0-3+GPS")
                    Assert.Contains(said, Function(s) s.Contains("Sensor deselected"))
@@ -80,7 +71,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub UnassignedMultiplexSlotReadsAsDash()
         Ui.Run(Sub()
-                   Dim m = Connected()
+                   Dim m = Ui.Connected()
                    m.MPXubat.Text = "5"
                    Dim confblock = CType(Ui.GetField(m, "confblock"), UShort())
                    confblock(12) = 1                 ' Multiplex telemetry
@@ -93,7 +84,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub P1PitotWithAnalogSensorSurvivesSaveAndRead()
         Ui.Run(Sub()
-                   Dim m = Connected()
+                   Dim m = Ui.Connected()
                    Answering(Sub()
                                  m.SpeedSensor.Text = "P1-3"
                                  m.tempSENSORs.Text = "analog"
@@ -110,7 +101,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub StandaloneC200SavedReadsBack()
         Ui.Run(Sub()
-                   Dim m = Connected()
+                   Dim m = Ui.Connected()
                    Answering(Sub() m.ESC.Text = "C200 (current sensor standalone)")
                    SaveAndRead(m, Sub() m.ESC.Text = "none")
                    Assert.Equal("C200 (current sensor standalone)", m.ESC.Text)
@@ -122,7 +113,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub FileHoldsTheEscTypeAfterHWv460Toggle()
         Ui.Run(Sub()
-                   Dim m = Connected()
+                   Dim m = Ui.Connected()
                    Dim f = TempFile()
                    Answering(Sub()
                                  m.ESC.Text = "Hobbywing Platinum v4"
@@ -143,7 +134,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub TooLargeFileGivesWrongFileSize()
         Ui.Run(Sub()
-                   Dim m = Connected()
+                   Dim m = Ui.Connected()
                    Dim f = TempFile()
                    File.WriteAllBytes(f, New Byte(299) {})
                    m.cfile.FileName = f
@@ -158,7 +149,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub TenSensorPlanFromSlot9KeepsThePatternSpacing()
         Ui.Run(Sub()
-                   Dim m = Connected()
+                   Dim m = Ui.Connected()
                    Ui.SetField(m, "SBUSman", True)
                    Ui.SetField(m, "FUT10", True)
                    m.SBUSmanESC1.Value = 9
@@ -172,7 +163,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub SecondAlarmLineWithoutAPinDropsOnlyItself()
         Ui.Run(Sub()
-                   Dim m = Connected()
+                   Dim m = Ui.Connected()
                    Ui.SetField(m, "ESCtype", 4)     ' OPT taken
                    Ui.SetField(m, "TELtype", 6)     ' and COM with it
                    Ui.CallMethod(m, "showall_Click", m, EventArgs.Empty)
@@ -192,7 +183,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub Port6PhotoHidesTheView3Labels()
         Ui.Run(Sub()
-                   Dim m = Connected()
+                   Dim m = Ui.Connected()
                    Ui.CallMethod(m, "showall_Click", m, EventArgs.Empty)
                    Ui.SetField(m, "HelpMe", 2)
                    Ui.CallMethod(m, "S32view_Click", m, EventArgs.Empty)
@@ -207,7 +198,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub NegativePT1000LimitIsStoredAsSignAndMagnitude()
         Ui.Run(Sub()
-                   Dim m = Connected()
+                   Dim m = Ui.Connected()
                    Answering(Sub() m.tempSENSORs.Text = "analog/PT")
                    m.T1select.Value = -20
                    Dim confblock = CType(Ui.GetField(m, "confblock"), UShort())
@@ -218,7 +209,7 @@ Public Class SetupRuleTests
     <Fact>
     Public Sub TogglingT1DirectionKeepsThePT1000Multiple()
         Ui.Run(Sub()
-                   Dim m = Connected()
+                   Dim m = Ui.Connected()
                    Answering(Sub() m.tempSENSORs.Text = "analog/PT")
                    m.T1select.Value = 600
                    m.T1lt.Checked = Not m.T1lt.Checked

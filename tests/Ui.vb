@@ -70,6 +70,15 @@ Public Module Ui
         Next
     End Sub
 
+    ' Shows the main window and waits until the stand-in has plugged itself in and the setup is read.
+    Public Function Connected() As frmUSB
+        S32Device.Reset()
+        Dim m As frmUSB = Main
+        m.Show()
+        Assert.True(WaitFor(Function() m.USBstat.Text = "Connected" AndAlso m.ReadButton.Enabled, 60000))
+        Return m
+    End Function
+
     Public Function GetField(o As Object, name As String) As Object
         Return FindField(o, name).GetValue(o)
     End Function

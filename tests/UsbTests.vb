@@ -1,19 +1,10 @@
 ' The program against the stand-in S32 (stubs/S32Device.vb), run as the program runs: Timer1 connects.
 Public Class UsbTests
 
-    ' Shows the main window and waits until the stand-in has plugged itself in and the setup is read.
-    Private Shared Function Connected() As frmUSB
-        S32Device.Reset()
-        Dim main As frmUSB = Ui.Main
-        main.Show()
-        Assert.True(Ui.WaitFor(Function() main.USBstat.Text = "Connected" AndAlso main.ReadButton.Enabled, 60000))
-        Return main
-    End Function
-
     <Fact>
     Public Sub ConnectsAndReadsTheSetup()
         Ui.Run(Sub()
-                   Dim main = Connected()
+                   Dim main = Ui.Connected()
                    Assert.Equal("R2123456", main.R2SNbutton.Text)
                    Assert.Equal("3.0.5", main.HWversionButton.Text)
                    Assert.Equal("1.5", main.BLversionButton.Text)
@@ -25,7 +16,7 @@ Public Class UsbTests
     <Fact>
     Public Sub SavedSettingsReadBack()
         Ui.Run(Sub()
-                   Dim main = Connected()
+                   Dim main = Ui.Connected()
                    main.confblock(5) = 14 ' motor poles
                    main.Maingear.Value = 60
                    main.Pinion.Value = 12
@@ -44,7 +35,7 @@ Public Class UsbTests
     <Fact>
     Public Sub UnplugResetsTheScreenAndPlugConnectsAgain()
         Ui.Run(Sub()
-                   Dim main = Connected()
+                   Dim main = Ui.Connected()
                    S32Device.Unplug()
                    Assert.True(Ui.WaitFor(Function() main.USBstat.Text = "-------"))
                    Assert.Equal("?", main.R2SNbutton.Text)
