@@ -13,7 +13,7 @@ Public Class DialogTests
 
     ' Raises the control's Click as a user's click does, also while its group is not on show.
     Private Shared Sub Click(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+        Ui.Click(c)
         Ui.Pump(100)
     End Sub
 

@@ -2,11 +2,6 @@ Imports System.IO
 
 Public Class HandlerTests
 
-    ' Raises Click as a user's click does, through the Handles clauses.
-    Private Shared Sub Click(c As Control)
-        Ui.CallMethod(c, "OnClick", EventArgs.Empty)
-    End Sub
-
     ' What the handlers wrote to confblock is put back after the controls were changed, and
     ' GetConfig must set the controls as they were.
     Private Shared Sub ReadBack(m As frmUSB, saved As UInt16())
@@ -21,7 +16,7 @@ Public Class HandlerTests
                    m.Show()
                    Dim tz As ComboBox = Ui.GetField(m, "TZbox")
                    tz.Text = "+5"
-                   Click(m.DSTbutton)
+                   Ui.Click(m.DSTbutton)
                    m.MagDdegrees.Value = 12 : m.MagDminutes.Value = 30
                    Assert.Equal(1250, CInt(m.confblock(68)))
                    m.MagDdegrees.Value = -7 : m.MagDminutes.Value = 45
@@ -31,9 +26,9 @@ Public Class HandlerTests
                    Dim saved = CType(m.confblock.Clone(), UInt16())
                    Assert.Equal({&H15, &H8000 + 775, 37, 800, 120, 125}, {67, 68, 70, 71, 72, 73}.Select(Function(i) CInt(saved(i))))
 
-                   Click(m.nazaClearAlarms)
+                   Ui.Click(m.nazaClearAlarms)
                    Assert.Equal({0, 0, 0, 0}, m.confblock.Skip(70).Take(4).Select(Function(v) CInt(v)))
-                   tz.Text = "0 GMT" : Click(m.DSTbutton) : m.MagDdegrees.Value = 1 : m.MagDminutes.Value = 0
+                   tz.Text = "0 GMT" : Ui.Click(m.DSTbutton) : m.MagDdegrees.Value = 1 : m.MagDminutes.Value = 0
 
                    ReadBack(m, saved)
                    Assert.Equal("+5", tz.Text)
@@ -49,16 +44,16 @@ Public Class HandlerTests
                    Dim m As frmUSB = Ui.Main
                    m.Show()
                    Dim sysmode As ComboBox = Ui.GetField(m, "SRXLrrxSysmode")
-                   Click(m.SRXLrrxButton)
+                   Ui.Click(m.SRXLrrxButton)
                    sysmode.Text = "2048 DSMS"
-                   Click(m.JETIaltAddrButton)
+                   Ui.Click(m.JETIaltAddrButton)
                    m.JETIaltAddr.Value = 42
                    Dim saved = CType(m.confblock.Clone(), UInt16())
                    Assert.Equal(&H14, saved(117) And &H3C)
                    Assert.Equal(&H100 + 42, CInt(saved(87)))
 
-                   Click(m.SRXLrrxButton) : sysmode.Text = "2048 DSMX"
-                   Click(m.JETIaltAddrButton) : m.JETIaltAddr.Value = 30
+                   Ui.Click(m.SRXLrrxButton) : sysmode.Text = "2048 DSMX"
+                   Ui.Click(m.JETIaltAddrButton) : m.JETIaltAddr.Value = 30
                    saved(12) = 14 ' SPEKTRUM SRXL, the telemetry whose options GetConfig reads
                    ReadBack(m, saved)
                    Assert.True(Ui.GetField(m, "SRXLrrx"))
@@ -74,16 +69,16 @@ Public Class HandlerTests
         Try
             Ui.Run(Sub()
                        Ui.Main.Show()
-                       Click(Ui.Main.Mute)
-                       Click(Ui.Main.MuteMusic)
+                       Ui.Click(Ui.Main.Mute)
+                       Ui.Click(Ui.Main.MuteMusic)
                        Ui.Main.Close()
                    End Sub)
             Ui.Run(Sub()
                        Ui.Main.Show()
                        Assert.True(Ui.GetField(Ui.Main, "muted"))
                        Assert.True(Ui.GetField(Ui.Main, "NOmusic"))
-                       Click(Ui.Main.Mute)
-                       Click(Ui.Main.MuteMusic)
+                       Ui.Click(Ui.Main.Mute)
+                       Ui.Click(Ui.Main.MuteMusic)
                    End Sub)
             Assert.False(markers.Any(Function(f) File.Exists(f)))
         Finally

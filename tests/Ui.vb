@@ -70,14 +70,21 @@ Public Module Ui
         Next
     End Sub
 
-    ' Shows the main window and waits until the stand-in has plugged itself in and the setup is read.
-    Public Function Connected() As frmUSB
+    ' Shows the main window and waits until the stand-in has plugged itself in and the setup is read;
+    ' prepare runs on the shown window before the stand-in plugs in.
+    Public Function Connected(Optional prepare As Action(Of frmUSB) = Nothing) As frmUSB
         S32Device.Reset()
         Dim m As frmUSB = Main
         m.Show()
+        prepare?.Invoke(m)
         Assert.True(WaitFor(Function() m.USBstat.Text = "Connected" AndAlso m.ReadButton.Enabled, 60000))
         Return m
     End Function
+
+    ' Raises the control's Click as a user's click does, through the Handles clauses.
+    Public Sub Click(c As Control)
+        CallMethod(c, "OnClick", EventArgs.Empty)
+    End Sub
 
     Public Function GetField(o As Object, name As String) As Object
         Return FindField(o, name).GetValue(o)

@@ -12,14 +12,11 @@ Public Class UpdateTests
 
     ' Connects the stand-in with the server at jlip; its bootloader is the server's 1.6, so no notice box.
     Private Shared Function Connected(jlip As String, Optional setup23 As UInteger = 0) As frmUSB
-        S32Device.Reset()
-        S32Device.Cfg(119) = &H606
-        S32Device.Cfg(23) = setup23
-        Dim m As frmUSB = Ui.Main
-        m.Show()
-        Ui.SetField(m, "JLip", jlip)
-        Assert.True(Ui.WaitFor(Function() m.USBstat.Text = "Connected" AndAlso m.ReadButton.Enabled, 60000))
-        Return m
+        Return Ui.Connected(Sub(m)
+                                S32Device.Cfg(119) = &H606
+                                S32Device.Cfg(23) = setup23
+                                Ui.SetField(m, "JLip", jlip)
+                            End Sub)
     End Function
 
     <Fact>
