@@ -1,4 +1,3 @@
-
 ' One round trip for each dialog that frmUSB opens: opened through the program's own opener, used
 ' through its own controls, closed, what reached frmUSB checked, opened again, never twice.
 Public Class DialogTests
