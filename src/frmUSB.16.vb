@@ -429,7 +429,7 @@ Partial Public Class frmUSB
         End If
     End Sub
 
-    Private Sub Mescinfo_Click(sender As Object, e As EventArgs) Handles Mescinfo.Click
+    Private Sub Mescinfo_Click(sender As Object, e As EventArgs) Handles Mescinfo.Click, ESCinfo.Click
         ' While the info window is open, further clicks on Mescinfo do nothing, even though the
         ' item stays enabled. ESCFCdataInfoDone must be called to clear the flag and re-enable the
         ' other menu items.

@@ -1309,6 +1309,7 @@ Partial Public Class frmUSB
                 End If
                 Bv4Pin = 0
                 Bv4A = False
+                Bv4Final = True
                 ' Clearing Bv4A means the moveables count on the next run no longer includes the
                 ' backup-buffer alarm.
                 Bv4Abutton.BackColor = Color.RosyBrown

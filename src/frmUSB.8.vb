@@ -93,6 +93,7 @@ Partial Public Class frmUSB
         ' when another ESC is chosen.
         If ESC.Text = "C200 (current sensor standalone)" Then
             C200 = True
+            confblock(26) = 1
             C200button.BackColor = Color.LawnGreen
             GBimotshunt.Visible = True
         End If

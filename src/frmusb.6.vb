@@ -120,6 +120,7 @@ Partial Public Class frmUSB
             DeleteUrlCacheEntry(strt)
             Request2 = DirectCast(HttpWebRequest.Create(requestuversion), System.Net.HttpWebRequest) ' look for official version
         End If
+        If ProxyUse Then Request2.Proxy = proxyObject
         Dim bver(7) As Byte
         Try
             Request2.Timeout = 6000

@@ -2,13 +2,6 @@
 ' through its own controls, closed, what reached frmUSB checked, opened again, never twice.
 Public Class DialogTests
 
-    Private Shared Function Shown() As frmUSB
-        Dim m As frmUSB = Ui.Main
-        m.Show()
-        Assert.True(Ui.WaitFor(Function() m.Visible, 10000))
-        Return m
-    End Function
-
     ' Raises the control's Click as a user's click does, also while its group is not on show.
     Private Shared Sub Click(c As Control)
         Ui.Click(c)
@@ -22,23 +15,19 @@ Public Class DialogTests
     <Fact>
     Public Sub BidShowsTheTagAndWritesItsChanges()
         Ui.Run(Sub()
-                   Dim m = Shown()
-                   Dim tag As UInt16() = Ui.GetField(m, "transblock")
-                   tag(40) = 3 : tag(41) = AscW("O") : tag(42) = AscW("l") : tag(43) = AscW("d")
-                   tag(57) = 2200 : tag(59) = 3 : tag(71) = 4 : tag(70) = 90 : tag(120) = 1
-                   m.evalBID()
+                   Dim m = Ui.Connected()
                    m.DataBusDevices.Text = "BID"                  ' calls BIDhandling twice
                    Dim b As BID = Global.S32Terminal.My.MyProject.Forms.BID
-                   Assert.True(Ui.WaitFor(Function() b.BOCbidname.Text = "Old"))
+                   Assert.True(Ui.WaitFor(Function() b.BOCbidname.Text = "Pack 1"))   ' the S32's tag, as the program polls it
                    Assert.Single(Open(Of BID)())
                    b.BOCbidname.Text = "New" : b.BOCcellnum.Value = 4 : b.BOCcapa.Value = 3300
                    Click(b.BwriteBID)
                    Assert.True(m.WRITEbidREQUEST)
-                   For i = 40 To 72 : tag(i) = m.transSblock(i) : Next   ' what BIDw sends comes back
-                   m.evalBID()
-                   Assert.Equal(4, CInt(m.BOCsetup1))                    ' the tag's auto-charge bit kept
+                   Assert.True(Ui.WaitFor(Function() S32Device.Bid(41) = AscW("N")))  ' written at the next poll
+                   Assert.Equal({3, 4, 3300, 2}, {40, 59, 57, 71}.Select(Function(i) CInt(S32Device.Bid(i))))  ' the tag's own setup bits kept
                    Click(b.Bexit)
                    Assert.Empty(Open(Of BID)())
+                   Assert.True(Ui.WaitFor(Function() m.BOCbidnameStr.StartsWith("New")))   ' read back at the next poll
                    Click(m.BIDconfig)
                    b = Global.S32Terminal.My.MyProject.Forms.BID
                    Assert.True(Ui.WaitFor(Function() b.BOCbidname.Text = "New" And b.BOCcellnum.Value = 4 And b.BOCcapa.Value = 3300))
@@ -50,7 +39,7 @@ Public Class DialogTests
     <Fact>
     Public Sub CvsDonePutsItsLimitsIntoTheSetup()
         Ui.Run(Sub()
-                   Dim m = Shown()
+                   Dim m = Ui.Connected()
                    m.DataBusDevices.Text = "CVS16"
                    Dim c = Open(Of CVS)().Single()
                    Ui.CallMethod(m, "CVShandling")
@@ -71,7 +60,7 @@ Public Class DialogTests
     <Fact>
     Public Sub LedLimitsLandInTheSetup()
         Ui.Run(Sub()
-                   Dim m = Shown()
+                   Dim m = Ui.Connected()
                    m.rpmSENSOR.Value = 2
                    Dim l = Open(Of LED)().Single()
                    l.MaxeRPMselect.Value = 300 : l.MineRPMSelect.Value = 100
@@ -90,7 +79,7 @@ Public Class DialogTests
     <Fact>
     Public Sub SpeedSensorShowsItsHint()
         Ui.Run(Sub()
-                   Dim m = Shown()
+                   Dim m = Ui.Connected()
                    m.SpeedSensor.Text = "Pitot0"
                    Dim h = Open(Of extMB)().Single()
                    Assert.Contains("#2560", h.MBb.Text)
@@ -105,9 +94,21 @@ Public Class DialogTests
     End Sub
 
     <Fact>
+    Public Sub EscInfoButtonShowsTheEscFcInformation()
+        Ui.Run(Sub()
+                   Dim m = Ui.Connected()
+                   Click(m.ESCinfo)
+                   Click(Open(Of ESCdataInfoEN)().Single().Done)
+                   Assert.Empty(Open(Of ESCdataInfoEN)())
+                   Click(m.ESCinfo)
+                   Assert.Single(Open(Of ESCdataInfoEN)())
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SBus2HelpButtonShowsFUThelp()
         Ui.Run(Sub()
-                   Dim m = Shown()
+                   Dim m = Ui.Connected()
                    Click(m.FUTsensorHelpButton)
                    Assert.Single(Open(Of FUThelp)())
                    Click(m.FUTsensorHelpButton)                     ' a second click closes it

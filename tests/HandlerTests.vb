@@ -12,8 +12,7 @@ Public Class HandlerTests
     <Fact>
     Public Sub NazaAndGpsSettingsReadBackAsSet()
         Ui.Run(Sub()
-                   Dim m As frmUSB = Ui.Main
-                   m.Show()
+                   Dim m As frmUSB = Ui.Connected()
                    Dim tz As ComboBox = Ui.GetField(m, "TZbox")
                    tz.Text = "+5"
                    Ui.Click(m.DSTbutton)
@@ -41,8 +40,7 @@ Public Class HandlerTests
     <Fact>
     Public Sub TelemetryOptionsReadBackAsSet()
         Ui.Run(Sub()
-                   Dim m As frmUSB = Ui.Main
-                   m.Show()
+                   Dim m As frmUSB = Ui.Connected()
                    Dim sysmode As ComboBox = Ui.GetField(m, "SRXLrrxSysmode")
                    Ui.Click(m.SRXLrrxButton)
                    sysmode.Text = "2048 DSMS"
@@ -68,13 +66,13 @@ Public Class HandlerTests
         Dim markers = {"mute.txt", "mutemusic.txt"}.Select(Function(n) Path.Combine(AppDomain.CurrentDomain.BaseDirectory, n)).ToArray()
         Try
             Ui.Run(Sub()
-                       Ui.Main.Show()
+                       Ui.Connected()
                        Ui.Click(Ui.Main.Mute)
                        Ui.Click(Ui.Main.MuteMusic)
                        Ui.Main.Close()
                    End Sub)
             Ui.Run(Sub()
-                       Ui.Main.Show()
+                       Ui.Connected()
                        Assert.True(Ui.GetField(Ui.Main, "muted"))
                        Assert.True(Ui.GetField(Ui.Main, "NOmusic"))
                        Ui.Click(Ui.Main.Mute)

@@ -105,6 +105,8 @@ Public Class SetupRuleTests
                    Answering(Sub() m.ESC.Text = "C200 (current sensor standalone)")
                    SaveAndRead(m, Sub() m.ESC.Text = "none")
                    Assert.Equal("C200 (current sensor standalone)", m.ESC.Text)
+                   Assert.True(CBool(Ui.GetField(m, "C200")))
+                   Assert.Equal(1UI, S32Device.Cfg(26))
                End Sub)
     End Sub
 
@@ -175,6 +177,23 @@ Public Class SetupRuleTests
                    Assert.Contains(said, Function(s) s.StartsWith("Alarm Line #2"))
                    Assert.Equal(1D, m.NumberOfAlarmlines.Value)
                    Assert.NotEqual(0, CInt(Ui.GetField(m, "Aline1Pin")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RefusedBackupBufferAlarmLeavesNoPin()
+        Ui.Run(Sub()
+                   Dim m = Ui.Connected()
+                   Ui.SetField(m, "ESCtype", 4)     ' OPT taken
+                   Ui.SetField(m, "TELtype", 6)     ' and COM with it
+                   Answering(Sub()
+                                 m.tempSENSORs.Text = "analog"   ' leaves one free pin
+                                 Ui.Click(m.Bv4Abutton)         ' which the backup-buffer alarm takes
+                             End Sub)
+                   Assert.NotEqual(0, m.confblock(4) And 7)
+                   Dim said = Answering(Sub() m.CBpulse1.Checked = True)   ' pulse #1 is placed first
+                   Assert.Contains(said, Function(s) s.StartsWith("R2bufferv4"))
+                   Assert.Equal(0, m.confblock(4) And 7)
                End Sub)
     End Sub
 

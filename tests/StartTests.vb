@@ -3,6 +3,7 @@ Public Class StartTests
     <Fact>
     Public Sub StartupShowsMainWindowAndWatchdogKeepsRunning()
         Ui.Run(Sub()
+                   S32Device.Reset()
                    Dim main As frmUSB = Ui.Main
                    Dim starter As Startup = Global.S32Terminal.My.MyProject.Forms.Startup
                    starter.Show()

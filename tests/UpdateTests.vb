@@ -96,7 +96,7 @@ Public Class UpdateTests
     End Sub
 
     <Fact>
-    Public Sub VersionCheckGoesThroughProxy()
+    Public Sub VersionCheckAndFlashGoThroughProxy()
         Dim server As TcpListener = UpdateServer.Server.Start(0)
         Dim here As String = AppDomain.CurrentDomain.BaseDirectory
         Try
@@ -107,6 +107,8 @@ Public Class UpdateTests
                        ' (127.x, localhost, ::1), so the address is 0.0.0.0, which stays on this machine.
                        Dim m = Connected("0.0.0.0:9")
                        Assert.Equal("2.30", m.availableFW.Text.TrimEnd(ChrW(0)))
+                       Ui.CallMethod(m, "Flash_Click", m.Flash, EventArgs.Empty)
+                       Assert.True(Ui.WaitFor(Function() m.APPversionButton.Text = "2.30" AndAlso m.ReadButton.Enabled, 60000))
                    End Sub)
         Finally
             server.Stop()
