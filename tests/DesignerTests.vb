@@ -40,7 +40,7 @@ Public Class DesignerTests
     <Fact>
     Public Sub EveryTextTheSetupDecoderGivesAComboBoxIsAnItem()
         Ui.Run(Sub()
-                   Dim f As frmUSB = Ui.Main
+                   Dim f As frmUSB = Ui.Connected()
                    Dim boxes = Controls(f).OfType(Of ComboBox)().Where(Function(b) b.Items.Count > 0 And b.Name <> "eRPMpoles").ToList()
                    ' Message boxes some setups raise are closed as they come.
                    Dim closer As New System.Windows.Forms.Timer() With {.Interval = 50}
