@@ -445,9 +445,9 @@ Public Class BID
                 VolLimit0.Value = Fix(voltLim / 10)
                 VolLimit1.Value = voltLim - VolLimit0.Value * 10
                 BOCbatyp.Enabled = True
-                VolLimit0.Enabled = True
-                VolLimit1.Enabled = True
-                BOCcapwarn.Enabled = True
+                VolLimit0.Enabled = False
+                VolLimit1.Enabled = False
+                BOCcapwarn.Enabled = False
             End If
             '
             If Not MAN Then
@@ -480,7 +480,6 @@ Public Class BID
                         CVSBIDposponed = True
                     End If
                 Else
-                    MsgBox(0)
                     CVS = False
                     BuseforCVS.BackColor = standardbackcolor
                     CellVolt01.Value = 25
@@ -752,8 +751,8 @@ Public Class BID
                     Me.BringToFront()
                 Else
                     BIDoutside = True
-                    BIDleft = CType(Me.Left, UInt16)
-                    BIDtop = CType(Me.Top, UInt16)
+                    BIDleft = CType(Math.Max(0, Me.Left), UInt16)
+                    BIDtop = CType(Math.Max(0, Me.Top), UInt16)
                 End If
                 ' These windows are raised after this form so they stay above it.
                 ' frmUSB.CVSandBIDtest raises both help windows whatever their flags.
