@@ -5,7 +5,7 @@ Public Class BIDhelpDE
     End Sub
 
     Private Sub BIDhelpDE_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Xseen makes only the first FormClosing of this window notify BID and frmUSB.
+        ' Xseen makes BID and frmUSB be notified only once for this window.
         If Xseen = False Then
             Xseen = True
             BID.BIDhelpDEdone()
@@ -14,6 +14,7 @@ Public Class BIDhelpDE
     End Sub
 
     Private Sub DoneBIDhelpDE_Click(sender As Object, e As EventArgs) Handles DoneBIDhelpDE.Click
+        Xseen = True
         BID.BIDhelpDEdone()
         frmUSB.BIDhelpDEdone()
         Me.Close()
@@ -30,6 +31,7 @@ Public Class BIDhelpDE
         ' While CVSandBIDtest is set, the window stays open even if BID is switched off.
         If (frmUSB.BIDena = False Or BID.BIDhelpDEactive = False) And frmUSB.CVSandBIDtest = False Then XX = True
         If XX = True Then
+            Xseen = True
             BID.BIDhelpDEdone()
             frmUSB.BIDhelpDEdone()
             Me.Close()
@@ -37,6 +39,7 @@ Public Class BIDhelpDE
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
+        Xseen = True
         BID.BIDhelpDEdone()
         frmUSB.BIDhelpDEdone()
         Me.Close()
