@@ -15,6 +15,7 @@ Public Class BIDhelpEN
         End If
     End Sub
     Private Sub Done_Click(sender As Object, e As EventArgs) Handles DoneBIDhelpEN.Click
+        Xseen = True
         BID.BIDhelpENdone()
         frmUSB.BIDhelpENdone()
         Me.Close()
@@ -29,12 +30,14 @@ Public Class BIDhelpEN
         ' Close when BID is off or its help is inactive, unless CVSandBIDtest is set.
         If Not (frmUSB.BIDena And BID.BIDhelpENactive) And Not frmUSB.CVSandBIDtest Then Dn = True
         If Dn Then
+            Xseen = True
             BID.BIDhelpENdone()
             frmUSB.BIDhelpENdone()
             Me.Close()
         End If
     End Sub
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
+        Xseen = True
         BID.BIDhelpENdone()
         frmUSB.BIDhelpENdone()
         Me.Close()
