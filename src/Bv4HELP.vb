@@ -28,11 +28,13 @@ Public Class Bv4HELP
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
+        Xseen = True
         frmUSB.Bv4HELPdone()
         Me.Close()
     End Sub
 
     Private Sub Bv4Done_Click(sender As Object, e As EventArgs) Handles Bv4Done.Click
+        Xseen = True
         frmUSB.Bv4HELPdone()
         Me.Close()
     End Sub
