@@ -51,9 +51,9 @@ Public Class CVS
         TMVbox.Width = 44
         TMVbox.Items.AddRange(New Object() {"2.0", "2.1", "2.2", "2.3", "2.4", "2.5", "2.6", "2.7", "2.8", "2.9", "3.0", "3.1", "3.2", "3.3", "3.4", "3.5", "3.6", "3.7", "3.8", "3.9", "4.0", "4.1", "4.2"})
         ' The cap is written back into frmUSB itself, so it persists even if the dialog is left
-        ' with Quit. Values above 39 are shown as 3.9.
-        If frmUSB.TMV > 39 Then
-            frmUSB.TMV = 39
+        ' with Quit. Values above 42 are shown as 4.2, the top list item.
+        If frmUSB.TMV > 42 Then
+            frmUSB.TMV = 42
         End If
         fmt = frmUSB.TMV / 10.0
         pc1 = CInt(fmt)                      'interger part, may frames unsigned integers
@@ -221,9 +221,9 @@ Public Class CVS
             ' still stores 37 tenths of a volt.
             frmUSB.TMV = CUShort(d * 10.0) 'Tenth of a Volt
         Else
-            ' With a comma as decimal separator, the dot in the item text is read as a group
-            ' separator. CInt then turns "3.7" into 37, already in tenths.
-            frmUSB.TMV = CInt(TMVbox.Text)
+            ' With a comma as decimal separator, the dot in the item text is dropped before
+            ' conversion. CInt then turns "3.7" into 37, already in tenths.
+            frmUSB.TMV = CInt(TMVbox.Text.Replace(".", ""))
         End If
         ' Each value is also stored in its own fixed slot of confblock, 63 to 66.
         frmUSB.confblock(63) = frmUSB.TMV 'CVS17 added, useful for freq os maxAMP, watch redundand decl s8 vs s32
@@ -232,7 +232,7 @@ Public Class CVS
             d = Convert.ToDouble(CMVbox.Text)
             frmUSB.CMV = CUShort(d * 10.0)   'Tenth of a Volt
         Else
-            frmUSB.CMV = CInt(CMVbox.Text)
+            frmUSB.CMV = CInt(CMVbox.Text.Replace(".", ""))
         End If
         frmUSB.confblock(64) = frmUSB.CMV 'CVS17 added, redundand decl s8 vs s32
 
@@ -240,7 +240,7 @@ Public Class CVS
             d = Convert.ToDouble(OOBbox.Text)
             frmUSB.OOB = CUShort(d * 10.0)
         Else
-            frmUSB.OOB = CInt(OOBbox.Text)
+            frmUSB.OOB = CInt(OOBbox.Text.Replace(".", ""))
         End If
         frmUSB.confblock(65) = frmUSB.OOB 'CVS17 added
 
