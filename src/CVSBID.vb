@@ -216,10 +216,22 @@ Public Class CVSBID
 
     End Sub
 
+    Private Function boxTextConverts(ByVal text As String) As Boolean
+        Dim d As Double
+        If NumberFormatInfo.CurrentInfo.NumberDecimalSeparator = "." Then
+            Return Double.TryParse(text, NumberStyles.Float Or NumberStyles.AllowThousands, CultureInfo.CurrentCulture, d)
+        End If
+        Return IsNumeric(text.Replace(".", ""))
+    End Function
+
     Private Sub Done_Click(sender As Object, e As EventArgs) Handles Done.Click
         ' Box texts use "." as separator. Only under a culture whose separator is "." is the text
         ' parsed as a double and scaled by ten. Otherwise it goes through CInt under the current
         ' culture.
+        If Not boxTextConverts(TMVbox.Text) OrElse Not boxTextConverts(CMVbox.Text) OrElse Not boxTextConverts(OOBbox.Text) OrElse Not IsNumeric(OOIRDbox.Text) Then
+            Beep()
+            Exit Sub
+        End If
         If System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator = "." Then
             Dim bocTMV As Double = System.Convert.ToDouble(TMVbox.Text)
             frmUSB.bocTMV = bocTMV * 10
