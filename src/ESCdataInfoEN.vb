@@ -14,6 +14,7 @@ Public Class ESCdataInfoEN
     End Sub
 
     Private Sub Done_Click(sender As Object, e As EventArgs) Handles Done.Click
+        Xseen = True
         frmUSB.ESCFCdataInfoDone()
         Me.Close()
     End Sub
@@ -35,6 +36,7 @@ Public Class ESCdataInfoEN
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
+        Xseen = True
         frmUSB.ESCFCdataInfoDone()
         Me.Close()
     End Sub
