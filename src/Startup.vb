@@ -10,6 +10,7 @@ Public Class Startup
         If Ctr10ms < 200 Then Exit Sub
         Ctr10ms = 0US
         If frmUSB.aliveCtr <> 0 Then Exit Sub
+        Timer1.Stop()
         MsgBox("scheisse")
         Me.Close()
     End Sub
