@@ -20,7 +20,6 @@ Public Class extMB
     End Sub
 
     Private Sub MBb_Click(sender As Object, e As EventArgs) Handles MBb.Click
-        frmUSB.MBoutcome()
         Close()
     End Sub
 
