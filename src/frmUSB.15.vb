@@ -17,10 +17,11 @@ Partial Public Class frmUSB
                 Else
                     MsgBox("Telemetrie zwanghaft zu HoTT geändert")
                 End If
+                ForcedHoTT = True
                 Telemetry.Text = "Graupner/SJ HoTTv4"
                 ' Telemetry.Text is HoTT from here on, so this pass takes the HoTT case. That case
-                ' reads ForcedHoTT to skip the sensor prompt and then clears it, so the flag
-                ' silences only one prompt.
+                ' reads ForcedHoTT to skip the sensor prompt and then clears it, so the flag is
+                ' set for the nested pass started by the text change and again for this pass.
                 ForcedHoTT = True   'stoppt eine Messagebox, die zwingt, die Sensoren auszuwählen
             End If
         End If
@@ -301,6 +302,7 @@ Partial Public Class frmUSB
                     End If
                     If Not muted Then My.Computer.Audio.Play(My.Resources.t3_terminated, AudioPlayMode.Background)
                     If ESCtype = 8 Then ESCtype = 7
+                    confblock(12) = ESCtype * 256 + TELtype
                     GBimotshunt.Visible = False
                 End If
                 If C200 = True Then
