@@ -559,7 +559,7 @@ Partial Public Class frmUSB
                 End If
 
             Case 10
-                If (noJIVE Or Not Jsig) And Not ESCtype = 1 Then
+                If Not (noJIVE Or Jsig) And Not ESCtype = 1 Then
                     ' Jsig is set so that later placement, such as CheckGPS, sees the JIVE port as
                     ' taken.
                     Jsig = True
