@@ -22,9 +22,9 @@ Partial Public Class frmUSB
         ' such as Mono's "Unix", an empty third word instead of an IndexOutOfRangeException.
         osVersion = splitOSvers(2)
         ' WIN8up is only ever set True here and never reset, so any other third word, such as "7",
-        ' leaves it at its prior value. The test is an exact string compare, so a word like "11"
-        ' does not match.
-        If osVersion = "8" Or osVersion = "8.1" Or osVersion = "10" Or osVersion = "10.1" Then WIN8up = True 'not USB3!
+        ' leaves it at its prior value. The test is an exact string compare against the listed
+        ' versions.
+        If osVersion = "8" Or osVersion = "8.1" Or osVersion = "10" Or osVersion = "10.1" Or osVersion = "11" Then WIN8up = True 'not USB3!
 
         R2SNbutton.Text = "?"
         HWversionButton.Text = "?.?.?"
