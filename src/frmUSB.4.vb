@@ -103,6 +103,7 @@ Partial Public Class frmUSB
             TerminalStartedAfterPlugging = False
             REPLUG.Visible = False
             If Not muted Then mciSendString("stop " & musicAlias, 0, 0, 0)
+            mciSendString("close " & musicAlias, 0, 0, 0)
         End If
         If hidGetVendorID(pHandle) = VendorID And hidGetProductID(pHandle) = ProductID Then
             hidSetReadNotify(hidGetHandle(VendorID, ProductID), False)
