@@ -35,7 +35,11 @@ Partial Public Class frmUSB
 
             If responseObjectBL.StatusCode = Net.HttpStatusCode.OK Then
                 Dim stream As System.IO.Stream = responseObjectBL.GetResponseStream
-                fsizei = stream.Read(infileBL, 0, infileBL.Length)
+                Dim n As Integer
+                Do
+                    n = stream.Read(infileBL, CInt(fsizei), infileBL.Length - CInt(fsizei))
+                    fsizei += n
+                Loop While n > 0 And fsizei < infileBL.Length
                 stream.Close()
             Else : MsgBox(String.Format("Server returned {0} {1}", responseObjectBL.StatusCode, responseObjectBL.StatusDescription))
             End If
@@ -80,7 +84,7 @@ Partial Public Class frmUSB
                             bldescrctr = bldescrctr + 1
                         Next
                         bldescrBig = ByteArrayToTextString(bldescr)                                 'text is accepted byte by byte
-                        bldescrSma = vbLf & bldescrBig.Substring(0, bldescrctr - 1) & vbLf & vbLf
+                        bldescrSma = vbLf & bldescrBig.Substring(0, Math.Max(bldescrctr - 1, 0)) & vbLf & vbLf
 
                         If Not updateanyway Then 'Normal case
                             If language = "EN" Then
@@ -171,7 +175,11 @@ Partial Public Class frmUSB
 
             If responseObjectBL.StatusCode = Net.HttpStatusCode.OK Then
                 Dim stream As System.IO.Stream = responseObjectBL.GetResponseStream
-                fsizei = stream.Read(infileBL, 0, infileBL.Length)
+                Dim n As Integer
+                Do
+                    n = stream.Read(infileBL, CInt(fsizei), infileBL.Length - CInt(fsizei))
+                    fsizei += n
+                Loop While n > 0 And fsizei < infileBL.Length
                 stream.Close()
             Else : MsgBox(String.Format("Server returned: {0} {1}", responseObjectBL.StatusCode, responseObjectBL.StatusDescription))
             End If
@@ -215,7 +223,7 @@ Partial Public Class frmUSB
                         bldescrctr = bldescrctr + 1
                     Next
                     bldescrBig = ByteArrayToTextString(bldescr)                                 'text is accepted byte by byte
-                    bldescrSma = vbLf & bldescrBig.Substring(0, bldescrctr - 1) & vbLf & vbLf
+                    bldescrSma = vbLf & bldescrBig.Substring(0, Math.Max(bldescrctr - 1, 0)) & vbLf & vbLf
 
                     If Not updateanyway Then 'Normal case
                         If language = "EN" Then
@@ -350,6 +358,8 @@ Partial Public Class frmUSB
                 End If
             Catch ex As Exception
                 fwdownlOK = True
+            Finally
+                If responseObject IsNot Nothing Then responseObject.Close()
             End Try
 
             If fsize > 1000 Then
@@ -442,6 +452,12 @@ Partial Public Class frmUSB
 
                 End If
                 'download of S32.3bin is finally finished
+            Else
+                If IPontop Then
+                    check4update2()
+                Else
+                    availableFW.Text = "error"
+                End If
             End If
 
         End If
