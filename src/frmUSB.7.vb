@@ -47,7 +47,7 @@ Partial Public Class frmUSB
             BOCbidnameStr = ""
             BOCbidname = TextStringToByteArray(BOCbidnameStr)
         End If
-        If BOCbidnamelen > 1 Then
+        If BOCbidnamelen >= 1 Then
             ' Only the low byte of each word is used. Characters outside printable ASCII 32..126
             ' become spaces, so the name is always printable.
             For i As Integer = 0 To BOCbidnamelen - 1 Step 1
