@@ -49,7 +49,7 @@ Partial Public Class frmUSB
             request = DirectCast(HttpWebRequest.Create(requestStrm), System.Net.HttpWebRequest)
         End If
         If ProxyUse Then request.Proxy = proxyObject
-        Dim response As HttpWebResponse
+        Dim response As HttpWebResponse = Nothing
         Try
             request.Timeout = 6000
             response = DirectCast(request.GetResponse(), System.Net.HttpWebResponse)
@@ -78,6 +78,8 @@ Partial Public Class frmUSB
             End If
         Catch ex As Exception
             ErrChk = True
+        Finally
+            If response IsNot Nothing Then response.Close()
         End Try
         If fsize <= 1000 Then Exit Sub
         availableFW.Text = "checking..."
@@ -199,10 +201,11 @@ Partial Public Class frmUSB
                     Dim bytesread As Integer = MyReader.Read(infile, 0, CInt(fsize))
                     MyReader.Close()
                 End Using
-            Catch ex As System.AccessViolationException
+            Catch ex As Exception
                 MsgBox(fname & " read error!")
+                fsize = 0
             End Try
-            If fsize > 6 Then started = True
+            If fsize > 6 Then started = True Else Exit Sub
             Dim i1 As Integer
             For i1 = 0 To 63
                 TxBuffer(i1) = 0
@@ -248,7 +251,7 @@ Partial Public Class frmUSB
 
             Send()
         Else
-            If fsize > 6 Then started = True
+            If fsize > 6 Then started = True Else Exit Sub
 
             Dim i As Integer
 
