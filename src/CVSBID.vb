@@ -49,10 +49,10 @@ Public Class CVSBID
         TMVbox.Width = 44
         TMVbox.Items.AddRange(New Object() {"2.0", "2.1", "2.2", "2.3", "2.4", "2.5", "2.6", "2.7", "2.8", "2.9", "3.0", "3.1", "3.2", "3.3", "3.4", "3.5", "3.6", "3.7", "3.8", "3.9", "4.0",
                                              "4.1", "4.2"})
-        ' Clamped at the top only, so 39 shows as "3.9". There is no lower clamp, and values below
+        ' Clamped at the top only, so 42 shows as "4.2". There is no lower clamp, and values below
         ' 10 show as "0.x".
-        If frmUSB.bocTMV > 39 Then
-            frmUSB.bocTMV = 39
+        If frmUSB.bocTMV > 42 Then
+            frmUSB.bocTMV = 42
         End If
         ' Values are held in tenths, so 37 shows as "3.7". Integer conversion of "/" rounds to
         ' nearest, half to even, so 37 / 10 = 3.7 becomes 4. The check below steps it back to 3,
@@ -226,8 +226,8 @@ Public Class CVSBID
 
     Private Sub Done_Click(sender As Object, e As EventArgs) Handles Done.Click
         ' Box texts use "." as separator. Only under a culture whose separator is "." is the text
-        ' parsed as a double and scaled by ten. Otherwise it goes through CInt under the current
-        ' culture.
+        ' parsed as a double and scaled by ten. Otherwise the dot is dropped and the text goes
+        ' through CInt, which gives tenths.
         If Not boxTextConverts(TMVbox.Text) OrElse Not boxTextConverts(CMVbox.Text) OrElse Not boxTextConverts(OOBbox.Text) OrElse Not IsNumeric(OOIRDbox.Text) Then
             Beep()
             Exit Sub
@@ -236,20 +236,20 @@ Public Class CVSBID
             Dim bocTMV As Double = System.Convert.ToDouble(TMVbox.Text)
             frmUSB.bocTMV = bocTMV * 10
         Else
-            frmUSB.bocTMV = CInt(TMVbox.Text)
+            frmUSB.bocTMV = CInt(TMVbox.Text.Replace(".", ""))
         End If
         If System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator = "." Then
             Dim bocCMV As Double = System.Convert.ToDouble(CMVbox.Text)
             frmUSB.bocCMV = bocCMV * 10
         Else
-            frmUSB.bocCMV = CInt(CMVbox.Text)
+            frmUSB.bocCMV = CInt(CMVbox.Text.Replace(".", ""))
         End If
 
         If System.Globalization.NumberFormatInfo.CurrentInfo.NumberDecimalSeparator = "." Then
             Dim bocOOB As Double = System.Convert.ToDouble(OOBbox.Text)
             frmUSB.bocOOB = bocOOB * 10
         Else
-            frmUSB.bocOOB = CInt(OOBbox.Text)
+            frmUSB.bocOOB = CInt(OOBbox.Text.Replace(".", ""))
         End If
 
         ' OOIRD is a whole percent, so it is stored as shown, without scaling.
@@ -344,8 +344,8 @@ Public Class CVSBID
     ''' Same clamping and display as in Load, plus the CMV default.
     ''' </summary>
     Private Sub eval()
-        If frmUSB.bocTMV > 39 Then
-            frmUSB.bocTMV = 39
+        If frmUSB.bocTMV > 42 Then
+            frmUSB.bocTMV = 42
         End If
         Dim full As Integer = frmUSB.bocTMV / 10
         If full * 10 > frmUSB.bocTMV Then
