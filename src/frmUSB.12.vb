@@ -375,9 +375,10 @@ Partial Public Class frmUSB
                     cfile1.Close()
                 End Using
 
-            Catch ex As System.AccessViolationException
+            Catch ex As Exception
                 ' filehandling error..
                 MsgBox(filame + " read error!")
+                Exit Sub
 
             End Try
 
@@ -398,7 +399,7 @@ Partial Public Class frmUSB
                         cfile2.Read(conffile, 0, fsize)
                         cfile2.Close()
                     End Using
-                Catch ex As System.AccessViolationException
+                Catch ex As Exception
                     ' filehandling error..
                     MsgBox(filame + " read error!")
 
@@ -444,7 +445,7 @@ Partial Public Class frmUSB
                     cfile1.Write(conffile, 0, &HF8)
                     cfile1.Close()
                 End Using
-            Catch ex As System.AccessViolationException
+            Catch ex As Exception
                 ' filehandling error..
                 MsgBox(filame + " write error!")
 
