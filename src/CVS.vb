@@ -260,9 +260,7 @@ Public Class CVS
         frmUSB.OOIRD = CInt(OOIRDbox.Text)
         frmUSB.confblock(66) = frmUSB.OOIRD 'CVS17 added
 
-        ' Me.Close raises FormClosing, which calls CVSoutcome again, so on this path it runs twice
-        ' and must tolerate repeated calls.
-        frmUSB.CVSoutcome()
+        ' Me.Close raises FormClosing, which calls CVSoutcome.
         Me.Close()
     End Sub
 

@@ -261,8 +261,7 @@ Public Class CVSBID
         ' Same layout for OOB (high byte) and OOIRD (low byte): OOB 20 and OOIRD 10 give 20 * 256
         ' + 10 = 5130.
         frmUSB.transSblock(72) = (frmUSB.bocOOB * 256) + frmUSB.bocOOIRD
-        ' Me.Close below raises FormClosing, which calls CVSBIDoutcome again.
-        BID.CVSBIDoutcome()
+        ' Me.Close below raises FormClosing, which calls CVSBIDoutcome.
         Me.Close()
     End Sub
 

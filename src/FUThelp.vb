@@ -6,14 +6,14 @@ Public Class FUThelp
     End Sub
 
     Private Sub FUThelp_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
-        ' Xseen makes this closing path report FUThelpdone at most once per form, even if
-        ' FormClosing fires again.
+        ' Xseen makes this form report FUThelpdone only once.
         If Xseen = False Then
             Xseen = True
             frmUSB.FUThelpdone()
         End If
     End Sub
     Private Sub DoneFUThelp_Click(sender As Object, e As EventArgs) Handles DoneFUThelp.Click
+        Xseen = True
         frmUSB.FUThelpdone()
         Me.Close()
     End Sub
@@ -30,12 +30,14 @@ Public Class FUThelp
         End If
         If frmUSB.FUThelpactive = False Then Xclose = True 'user closed it
         If Xclose = True Then
+            Xseen = True
             frmUSB.FUThelpdone()
             Me.Close()
         End If
     End Sub
 
     Private Sub PictureBox1_Click(sender As Object, e As EventArgs) Handles PictureBox1.Click
+        Xseen = True
         frmUSB.FUThelpdone()
         Me.Close()
     End Sub

@@ -85,8 +85,7 @@ Public Class LED
         End Sub
 
         ''' <summary>
-        ''' A nonzero threshold turns its alarm on. Done_Click sets the same flags before closing,
-        ''' so OK runs LEDoutcome twice.
+        ''' A nonzero threshold turns its alarm on. Done_Click sets the same flags before closing.
         ''' </summary>
         Private Sub LED_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
             If (MineRPMSelect.Value > 0) Then
@@ -114,8 +113,6 @@ Public Class LED
             Else
                 frmUSB.LEDmaxALARM = 0
             End If
-
-            frmUSB.LEDoutcome()
 
             Me.Close()
 

@@ -90,6 +90,7 @@ Public Class Proxy
         End If
 
         frmUSB.RC = True
+        Xseen = True
         frmUSB.ProxyOutcome()
 
         Me.Close()
@@ -97,8 +98,8 @@ Public Class Proxy
     End Sub
 
     Private Sub ProxyServerINPUT_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
-        ' ProxyOutcome is called on the first close only. Done and Dismiss also call it before
-        ' Close.
+        ' ProxyOutcome is called on the first close only. Done and Dismiss call it themselves
+        ' before Close and set Xseen.
         If Xseen = False Then
             Xseen = True
             frmUSB.ProxyOutcome()
@@ -108,6 +109,7 @@ Public Class Proxy
     Private Sub ProxyServerINPUTdismiss_Click(sender As Object, e As EventArgs) Handles ProxyServerINPUTdismiss.Click
         'reset face - global abort
         frmUSB.RC = False
+        Xseen = True
         frmUSB.ProxyOutcome()
         Me.Close()
     End Sub

@@ -23,11 +23,13 @@ Public Class ServerIP
     Private Sub serverIPdismiss_Click(sender As Object, e As EventArgs) Handles serverIPdismiss.Click
         ' Typed octets are already in frmUSB, so dismissing only clears srvIPhasbeenset.
         frmUSB.srvIPhasbeenset = False
+        Xseen = True
         frmUSB.srvIPoutcome()
         Me.Close()
     End Sub
     Private Sub serverIPset_Click(sender As Object, e As EventArgs) Handles serverIPset.Click
         frmUSB.srvIPhasbeenset = True
+        Xseen = True
         frmUSB.srvIPoutcome()
         Me.Close()
     End Sub
