@@ -81,7 +81,7 @@ Partial Public Class frmUSB
         Finally
             If response IsNot Nothing Then response.Close()
         End Try
-        If fsize <= 1000 Then Exit Sub
+        If fsize <= 1000 Then availableFW.Text = "error" : Exit Sub
         availableFW.Text = "checking..."
         Dim Request2 As HttpWebRequest
         Dim responseN As HttpWebResponse
