@@ -31,6 +31,8 @@ Public Class DialogTests
                    Click(m.BIDconfig)
                    b = Global.S32Terminal.My.MyProject.Forms.BID
                    Assert.True(Ui.WaitFor(Function() b.BOCbidname.Text = "New" And b.BOCcellnum.Value = 4 And b.BOCcapa.Value = 3300))
+                   b.Location = New Drawing.Point(-1000, 300)          ' on a screen left of the main one
+                   Assert.True(Ui.WaitFor(Function() b.BIDoutside))
                    Click(m.BIDconfig)                               ' the icon again closes it
                    Assert.True(Ui.WaitFor(Function() Open(Of BID)().Count = 0))
                End Sub)
@@ -51,7 +53,13 @@ Public Class DialogTests
                    Assert.Equal(30, CInt(m.confblock(66)))
                    Assert.Empty(Open(Of CVS)())
                    Click(m.CVSconfig)
-                   Assert.Single(Open(Of CVS)())
+                   ' The top item under a comma culture whose group separator is no dot; it shows again.
+                   Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+                   Ui.GetField(Open(Of CVS)().Single(), "TMVbox").Text = "4.2"
+                   Click(Open(Of CVS)().Single().Done)
+                   Assert.Equal(42, CInt(m.confblock(63)))
+                   Click(m.CVSconfig)
+                   Assert.Equal("4.2", Ui.GetField(Open(Of CVS)().Single(), "TMVbox").Text)
                    Click(m.CVSconfig)
                    Assert.True(Ui.WaitFor(Function() Open(Of CVS)().Count = 0))
                End Sub)

@@ -197,6 +197,17 @@ Public Class SetupRuleTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub UnidisplayWithoutTheJivePortIsDeselected()
+        Ui.Run(Sub()
+                   Dim m = Ui.Connected()
+                   Answering(Sub() m.ESC.Text = "HiFei KingKong III Pro")   ' its setup leaves no JIVE port
+                   Dim said = Answering(Sub() m.Displaybox.Text = "SM Unidisplay")
+                   Assert.Contains(said, Function(s) s.EndsWith("Unidisplay deselected"))
+                   Assert.Equal("none", m.Displaybox.Text)
+               End Sub)
+    End Sub
+
     ' --- port views ---
 
     <Fact>
