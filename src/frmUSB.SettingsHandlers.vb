@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public Class frmUSB
     Inherits System.Windows.Forms.Form
 
-    ' Each settings handler here writes back what GetConfig (frmUSB.13.vb) reads from confblock.
+    ' Each settings handler here writes back what GetConfig (frmUSB.GetConfig.vb) reads from confblock.
 
 #Region "NAZA and GPS settings"
 
