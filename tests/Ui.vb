@@ -5,6 +5,15 @@ Imports System.Threading
 ' instances (My.Forms) of that thread and Timer1 as the clock, pumped by Application.DoEvents.
 Public Module Ui
 
+    ' Mono plays the program's sounds through ALSA. With no sound card here each player thread
+    ' never ends and keeps a core busy, so the tests slow down one another; ALSA's null device
+    ' takes the sounds instead.
+    Sub New()
+        Dim conf As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "alsa-null.conf")
+        IO.File.WriteAllText(conf, "pcm.!default { type null }" & vbLf)
+        Environment.SetEnvironmentVariable("ALSA_CONFIG_PATH", conf)
+    End Sub
+
     ' Runs body on a new STA thread and rethrows what it threw; a hang (a modal box) fails.
     Public Sub Run(body As Action, Optional seconds As Integer = 120)
         Dim failure As Exception = Nothing
