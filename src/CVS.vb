@@ -212,18 +212,10 @@ Public Class CVS
     End Sub
 
 
-    Private Function boxTextConverts(ByVal text As String) As Boolean
-        Dim d As Double
-        If NumberFormatInfo.CurrentInfo.NumberDecimalSeparator = "." Then
-            Return Double.TryParse(text, NumberStyles.Float Or NumberStyles.AllowThousands, CultureInfo.CurrentCulture, d)
-        End If
-        Return IsNumeric(text.Replace(".", ""))
-    End Function
-
     Private Sub Done_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Done.Click
         Dim d As Double
 
-        If Not boxTextConverts(TMVbox.Text) OrElse Not boxTextConverts(CMVbox.Text) OrElse Not boxTextConverts(OOBbox.Text) OrElse Not IsNumeric(OOIRDbox.Text) Then
+        If Not CVSBID.boxTextConverts(TMVbox.Text) OrElse Not CVSBID.boxTextConverts(CMVbox.Text) OrElse Not CVSBID.boxTextConverts(OOBbox.Text) OrElse Not IsNumeric(OOIRDbox.Text) Then
             Beep()
             Exit Sub
         End If

@@ -216,7 +216,11 @@ Public Class CVSBID
 
     End Sub
 
-    Private Function boxTextConverts(ByVal text As String) As Boolean
+    ''' <summary>
+    ''' Whether Done can convert a box's text under the current culture. CVS checks its boxes
+    ''' with it too.
+    ''' </summary>
+    Friend Shared Function boxTextConverts(ByVal text As String) As Boolean
         Dim d As Double
         If NumberFormatInfo.CurrentInfo.NumberDecimalSeparator = "." Then
             Return Double.TryParse(text, NumberStyles.Float Or NumberStyles.AllowThousands, CultureInfo.CurrentCulture, d)
