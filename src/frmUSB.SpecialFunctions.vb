@@ -170,12 +170,13 @@ Partial Public Class frmUSB
 		SBUSchecksomethingAssigned()
 		If SBUSsomethingAssigned = True Then
 			' Tells SBUSmanAssign_Click not to click FUT10button in turn. It is cleared at the end
-			' of every SBUSmanAssign_Click run.
+			' of every SBUSmanAssign_Click run, so it is set again before the second click.
 			CalledFromFUT10 = True
 			If SBUSman = False Then
 				SBUSmanAssign.PerformClick()
 			Else
 				SBUSmanAssign.PerformClick()
+				CalledFromFUT10 = True
 				SBUSmanAssign.PerformClick()
 			End If
 		End If

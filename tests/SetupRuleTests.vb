@@ -160,6 +160,21 @@ Public Class SetupRuleTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Fut10OffWhileAssigningByHandStaysOff()
+        Ui.Run(Sub()
+                   Dim m = Ui.Connected()
+                   Answering(Sub()
+                                 m.Telemetry.Text = "Futaba S.Bus2"
+                                 Ui.Click(m.SBUSmanAssign)        ' which turns FUT10 on with it
+                             End Sub)
+                   Assert.True(CBool(Ui.GetField(m, "FUT10")))
+                   Answering(Sub() Ui.Click(m.FUT10button))
+                   Assert.False(CBool(Ui.GetField(m, "FUT10")))
+                   Assert.True(CBool(Ui.GetField(m, "SBUSman")))
+               End Sub)
+    End Sub
+
     ' --- alarm lines ---
 
     <Fact>
