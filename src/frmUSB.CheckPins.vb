@@ -332,11 +332,11 @@ Partial Public Class frmUSB
                     SBplusOUT = True
                 End If
             End If
-            ' And binds tighter than Or. With ESCtype 1, JIVE is taken as soon as SBUS is
+            ' And binds tighter than Or. With ESCtype 1, a free JIVE is taken as soon as SBUS is
             ' unavailable or taken, without checking whether OPT or COM is still free. The same
             ' form recurs for every door 4 below.
             If Tsens = 99 And (Osig = True And Ocentre = True And (noCOM Or Csig) And noJIVE = False And Jsig = False _
-                                       Or (ESCtype = 1) And (noSBUS Or Ssig)) Then 'and if needed door 4
+                                       Or (ESCtype = 1) And (noSBUS Or Ssig) And Jsig = False) Then 'and if needed door 4
                 Tsens = tempA4
                 Jsig = True
 
@@ -464,7 +464,7 @@ Partial Public Class frmUSB
                 SBplusOUT = True
             End If
             If Tsens = 199 And (Osig = True And Ocentre = True And (noCOM Or Csig) And noJIVE = False And Jsig = False _
-                                       Or (ESCtype = 1) And (noSBUS Or Ssig)) Then 'and if needed door 4
+                                       Or (ESCtype = 1) And (noSBUS Or Ssig) And Jsig = False) Then 'and if needed door 4
                 Tsens = tempD4
                 Jsig = True
 
@@ -608,7 +608,7 @@ Partial Public Class frmUSB
                 SBplusOUT = True
             End If
             If Rsensor = 0 And (Osig = True And Ocentre = True And (noCOM Or Csig) And noJIVE = False And Jsig = False _
-               Or (ESCtype = 1) And (noSBUS Or Ssig)) Then 'and if needed door 4
+               Or (ESCtype = 1) And (noSBUS Or Ssig) And Jsig = False) Then 'and if needed door 4
                 Rsensor = rpm4
                 Jsig = True
 
@@ -767,7 +767,7 @@ Partial Public Class frmUSB
                 RB3comGND.Checked = True
             End If
             If Aline1Pin = 0 And (Osig = True And Ocentre = True And (noCOM Or Csig) And noJIVE = False And Jsig = False _
-                                       Or (ESCtype = 1) And (noSBUS Or Ssig)) Then 'and if needed door 4
+                                       Or (ESCtype = 1) And (noSBUS Or Ssig) And Jsig = False) Then 'and if needed door 4
                 Aline1Pin = 4
                 Jsig = True
 
@@ -860,7 +860,7 @@ Partial Public Class frmUSB
                 RB3comGND.Checked = True
             End If
             If Aline2Pin = 0 And (Osig = True And Ocentre = True And (noCOM Or Csig) And noJIVE = False And Jsig = False _
-                                       Or (ESCtype = 1) And (noSBUS Or Ssig)) Then 'and if needed door 4
+                                       Or (ESCtype = 1) And (noSBUS Or Ssig) And Jsig = False) Then 'and if needed door 4
                 Aline2Pin = 4
                 Jsig = True
 
@@ -964,7 +964,7 @@ Partial Public Class frmUSB
 
                 GBv1alarm.Visible = True
             End If
-            If volt1Pin = 0 And (Osig = True And Ocentre = True And (noCOM Or Csig) And (noJIVE = False And Jsig = False) Or (ESCtype = 1) And (noSBUS Or Ssig)) Then 'and if needed ..
+            If volt1Pin = 0 And (Osig = True And Ocentre = True And (noCOM Or Csig) And (noJIVE = False And Jsig = False) Or (ESCtype = 1) And (noSBUS Or Ssig) And Jsig = False) Then 'and if needed ..
                 volt1Pin = 4
                 Jsig = True
 
@@ -1073,7 +1073,7 @@ Partial Public Class frmUSB
 
                 GBv2alarm.Visible = True
             End If
-            If volt2Pin = 0 And (Osig = True And Ocentre = True And (noCOM Or Csig) And (noJIVE = False And Jsig = False) Or (ESCtype = 1) And (noSBUS Or Ssig)) Then 'and if needed ..
+            If volt2Pin = 0 And (Osig = True And Ocentre = True And (noCOM Or Csig) And (noJIVE = False And Jsig = False) Or (ESCtype = 1) And (noSBUS Or Ssig) And Jsig = False) Then 'and if needed ..
                 volt2Pin = 4
                 Jsig = True
 
@@ -1205,7 +1205,7 @@ Partial Public Class frmUSB
                     Text3comSig.Text = "servo pulse 1"
                     RB3comGND.Checked = True
                 End If
-                If pulse1Pin = 0 And (Osig = True And Ocentre = True And (noCOM Or Csig) And noJIVE = False And Jsig = False Or (ESCtype = 1) And (noSBUS Or Ssig)) Then 'and if needed ...
+                If pulse1Pin = 0 And (Osig = True And Ocentre = True And (noCOM Or Csig) And noJIVE = False And Jsig = False Or (ESCtype = 1) And (noSBUS Or Ssig) And Jsig = False) Then 'and if needed ...
                     pulse1Pin = 4
                     Jsig = True
 
@@ -1265,7 +1265,7 @@ Partial Public Class frmUSB
                     Text3comSig.Text = "servo pulse 2"
                     RB3comGND.Checked = True
                 End If
-                If pulse2Pin = 0 And (Osig = True And Ocentre = True And (noCOM Or Csig) And noJIVE = False And Jsig = False Or (ESCtype = 1) And (noSBUS Or Ssig)) Then 'and if needed ...
+                If pulse2Pin = 0 And (Osig = True And Ocentre = True And (noCOM Or Csig) And noJIVE = False And Jsig = False Or (ESCtype = 1) And (noSBUS Or Ssig) And Jsig = False) Then 'and if needed ...
                     pulse2Pin = 4
                     Jsig = True
 
@@ -1342,7 +1342,7 @@ Partial Public Class frmUSB
 
                     RB3comGND.Checked = True
                 End If
-                If Bv4Pin = 0 And (Osig = True And Ocentre = True And (noCOM Or Csig) And noJIVE = False And Jsig = False Or (ESCtype = 1) And (noSBUS Or Ssig)) Then 'and if needed ...
+                If Bv4Pin = 0 And (Osig = True And Ocentre = True And (noCOM Or Csig) And noJIVE = False And Jsig = False Or (ESCtype = 1) And (noSBUS Or Ssig) And Jsig = False) Then 'and if needed ...
                     Bv4Pin = 4
                     Jsig = True
 

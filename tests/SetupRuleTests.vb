@@ -223,6 +223,25 @@ Public Class SetupRuleTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SensorWithoutAPinLeavesTheJivePinToItsOwner()
+        Ui.Run(Sub()
+                   Dim m = Ui.Connected()
+                   Dim said = Answering(Sub()
+                                            m.ESC.Text = "Kontronik JIVE, Heli JIVE"
+                                            m.Telemetry.Text = "Futaba S.Bus2"   ' takes the SBUS pin
+                                            m.SpeedSensor.Text = "Pitot0"        ' both OPT pins
+                                            m.Displaybox.Text = "JETIbox"        ' the COM pin
+                                            m.tempSENSORs.Text = "analog"        ' the JIVE pin
+                                            m.T1select.Value = 50
+                                            m.NumberOfAlarmlines.Value = 1       ' finds no pin
+                                        End Sub)
+                   Assert.Contains(said, Function(s) s.EndsWith("Line deselected"))
+                   Assert.Equal("analog-active t-sensor", m.Text2jiveSig.Text)
+                   Assert.Equal(0, CInt(Ui.GetField(m, "Aline1Pin")))
+               End Sub)
+    End Sub
+
     ' --- port views ---
 
     <Fact>
