@@ -139,10 +139,10 @@ Partial Public Class frmUSB
             If (temp3 * 100 + temp4 * 10) > temp2 Then
                 temp4 = temp4 - 1
             End If
-            r001v = temp2 - temp3 * 100 - temp4 * 10
-            ' Only an integer part below 51 reaches the controls; a larger result leaves r1v and
-            ' r01v at their previous values.
+            ' Only an integer part below 51 reaches the controls; a larger result leaves r1v,
+            ' r01v and r001v at their previous values.
             If temp3 < 51 Then
+                r001v = temp2 - temp3 * 100 - temp4 * 10
                 r1v = temp3
                 r01v = temp4
                 ' Each assignment fires that control's handler, which rewrites confblock(7) from
@@ -189,8 +189,8 @@ Partial Public Class frmUSB
             If (temp3 * 100 + temp4 * 10) > temp2 Then
                 temp4 = temp4 - 1
             End If
-            r001v = temp2 - temp3 * 100 - temp4 * 10
             If temp3 < 51 Then
+                r001v = temp2 - temp3 * 100 - temp4 * 10
                 r1v = temp3
                 r01v = temp4
                 R1.Value = CDec(r1v)
@@ -218,8 +218,8 @@ Partial Public Class frmUSB
             If (temp2 * 100 + temp3 * 10) > temp Then
                 temp3 = temp3 - 1
             End If
-            r001v = temp - (temp2 * 100) - (temp3 * 10)
             If temp2 < 51 Then
+                r001v = temp - (temp2 * 100) - (temp3 * 10)
                 r1v = temp2
                 r01v = temp3
                 R1.Value = CDec(r1v)
@@ -247,8 +247,8 @@ Partial Public Class frmUSB
             If (temp2 * 100 + temp3 * 10) > temp Then
                 temp3 = temp3 - 1
             End If
-            r001v = temp - (temp2 * 100) - (temp3 * 10)
             If temp2 < 51 Then
+                r001v = temp - (temp2 * 100) - (temp3 * 10)
                 r1v = temp2
                 r01v = temp3
                 R1.Value = CDec(r1v)

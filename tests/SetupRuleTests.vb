@@ -257,6 +257,20 @@ Public Class SetupRuleTests
                End Sub)
     End Sub
 
+    ' --- gear ratio ---
+
+    <Fact>
+    Public Sub RatioAboveWhatTheBoxesHoldKeepsTheWholeOldRatio()
+        Ui.Run(Sub()
+                   Dim m = Ui.Connected()
+                   m.Maingear.Value = 68
+                   m.Pinion.Value = 7                 ' 9.71
+                   Dim before As UShort = m.confblock(7)
+                   m.Pinion.Value = 1                 ' 68.00
+                   Assert.Equal(before, m.confblock(7))
+               End Sub)
+    End Sub
+
     ' --- temperature limits ---
 
     <Fact>
