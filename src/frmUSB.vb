@@ -253,13 +253,13 @@ Partial Public Class frmUSB
     ''' return value is the ID of the button pressed, or zero on failure. Text passes through the
     ''' ANSI code page.
     ''' </summary>
-    Private Declare Function MessageBox Lib "user32" Alias "MessageBoxA" (ByVal hwnd As Long, ByVal lpText As String, ByVal lpCaption As String, ByVal wType As Long) As Long
+    Private Declare Function MessageBox Lib "user32" Alias "MessageBoxA" (ByVal hwnd As IntPtr, ByVal lpText As String, ByVal lpCaption As String, ByVal wType As Integer) As Integer
     ''' <summary>
     ''' Returns the active window attached to the calling thread's message queue, or zero when there
     ''' is none. This handle suits the owner argument of MessageBox, which keeps the box in front of
     ''' that window.
     ''' </summary>
-    Private Declare Function GetActiveWindow Lib "user32" () As Long
+    Private Declare Function GetActiveWindow Lib "user32" () As IntPtr
 
 #Region "FORM GARBAGE"
 
